@@ -1,0 +1,56 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuDelete2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ssStatus As System.Windows.Forms.Label
+    Friend WithEvents tmrTimer As System.Windows.Forms.Timer
+    Friend WithEvents chAllowed As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ttToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents MenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCentreWindow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblStop As System.Windows.Forms.Label
+    Friend WithEvents lblStart As System.Windows.Forms.Label
+    Friend WithEvents llNoControllingPrograms As System.Windows.Forms.LinkLabel
+    Friend WithEvents pSectionPanel As System.Windows.Forms.Panel
+    Friend WithEvents picCorner As System.Windows.Forms.PictureBox
+    Friend WithEvents llInstanceLaunching As System.Windows.Forms.LinkLabel
+    Friend WithEvents llInstanceControlling As System.Windows.Forms.LinkLabel
+    Friend WithEvents pInstanceControlling As System.Windows.Forms.Panel
+    Friend WithEvents mnuSectionInstanceControlling As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSectionInstanceLaunching As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents pInstanceLaunching As System.Windows.Forms.Panel
+    Friend WithEvents lstvLaunching As System.Windows.Forms.ListView
+    Friend WithEvents chName As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chStatus2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chFilename As System.Windows.Forms.ColumnHeader
+    Friend WithEvents llNoLaunchingPrograms As System.Windows.Forms.LinkLabel
+    Friend WithEvents ssPrograms As System.Windows.Forms.Label
+    Friend WithEvents mnuInstallPrograms As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuIPLine As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents chArguments As System.Windows.Forms.ColumnHeader
+    Friend WithEvents mnuProtection As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProtect As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProtectLine1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCreatePassword As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProtectLine2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuReset As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmrLaunching As System.Windows.Forms.Timer
+    Friend WithEvents mnuCut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPaste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSelectAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuProperties As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuST_IC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuST_IL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuIC_Start As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuIC_Stop As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuIL_Start As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuIL_Stop As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDeleteSub As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuDeleteEnabled As System.Windows.Forms.ToolStripMenuItem
+End Class
