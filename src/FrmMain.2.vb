@@ -23,15 +23,15 @@ Partial Public Class FrmMain
     Dim bClosing As Boolean = False
     Dim bWasMaximized As Boolean = False
 
-    Dim bINSTANCE_CONTROLLING_ENGINE_Running As Boolean = False
+    Friend bINSTANCE_CONTROLLING_ENGINE_Running As Boolean = False
     Dim bINSTANCE_LAUNCHING_ENGINE_Running As Boolean = False
-    Dim bINSTANCE_MEMORY_ENGINE_Running As Boolean = False
+    Friend bINSTANCE_MEMORY_ENGINE_Running As Boolean = False
 
     Dim oIC_Copied As New System.Collections.ArrayList()
     Public oINSTANCE_CONTROLLING_List As New System.Collections.ArrayList()
     Dim oIL_Copied As New System.Collections.ArrayList()
 
-    Dim bIsProtected As Boolean = False
+    Friend bIsProtected As Boolean = False
     Dim bWndOpen As Boolean = False
 
 #End Region

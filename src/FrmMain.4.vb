@@ -319,7 +319,7 @@ Partial Public Class FrmMain
     ' Event Handlers
     ' -----------------------------------------------------------------------------------------
 
-    Private Sub pTop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub pTop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pTop.Paint
         Try
             ' Nothing is painted while the window is minimized.
             If Me.WindowState <> FormWindowState.Minimized Then
@@ -485,7 +485,7 @@ Partial Public Class FrmMain
     End Sub
 
 
-    Private Sub mnuAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAdd.Click, mnuAdd2.Click
         If wndCheckProtection(False) = DialogResult.No Then Exit Sub
 
         ' Opens the add dialog for the section currently shown. History has no add dialog.
@@ -553,31 +553,31 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub mnuReportBug_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuReportBug_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuReportBug.Click
         windows_OpenEmail("bugs@software.example", My.Application.Info.Title & " Bug Report")
     End Sub
 
-    Private Sub mnuForum_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuForum_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuForum.Click
         windows_OpenWebsite("http://www.software.example/forum/")
     End Sub
 
-    Private Sub mnuHomepage_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuHomepage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuHomepage.Click
         windows_OpenWebsite("http://www.software.example/")
     End Sub
 
-    Private Sub mnuCheckForUpdates_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuCheckForUpdates_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCheckForUpdates.Click
         Dim oUpdates As New FrmUpdates
         oUpdates.ShowDialog()
         oUpdates = Nothing
     End Sub
 
-    Private Sub mnuAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAbout.Click, mnuAbout2.Click
         Dim oAbout As New FrmAbout
         oAbout.ShowDialog()
         oAbout = Nothing
     End Sub
 
-    Private Sub mnuAboutWindows_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuAboutWindows_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAboutWindows.Click, mnuAboutWindows2.Click
         windows_About(Me.Handle.ToInt32, "")
     End Sub
 

@@ -9,7 +9,7 @@ Partial Public Class FrmMain
     ''' chain, so exactly one hint is written per call and order decides which item wins. An item
     ''' missing from the chain falls through to the Else branch and counts as "no hint".
     ''' </summary>
-    Private Sub tmrMenuText_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tmrMenuText_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrMenuText.Tick
         'menu bar
         If mnuNew.Selected Or mnuNewHistory.Selected Then
             ' Items joined with Or share one text because they are alternate entries for the same

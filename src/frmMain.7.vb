@@ -12,7 +12,7 @@ Partial Public Class FrmMain
 
 #Region "Windows Drag / Drop"
 
-    Private Sub lstvControlling_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles llNoControllingPrograms.DragDrop
+    Private Sub lstvControlling_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles llNoControllingPrograms.DragDrop, lstvControlling.DragDrop
         Try
             If wndCheckProtection(False) = Windows.Forms.DialogResult.No Then Exit Sub
             ' DragEnter allows a drop only when FileDrop data is present, so this is expected to
@@ -129,7 +129,7 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub lstvControlling_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles llNoControllingPrograms.DragEnter
+    Private Sub lstvControlling_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles llNoControllingPrograms.DragEnter, lstvControlling.DragEnter
         Try
             'Make sure what is being dragged is files
             If e.Data.GetDataPresent(DataFormats.FileDrop) Then
@@ -152,7 +152,7 @@ Partial Public Class FrmMain
 
 #Region "Status Enabled / Disabled"
 
-    Private Sub mnuStatusEnabled_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuStatusEnabled_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStatusEnabled.Click
         ' Each handler asks wndCheckProtection first, and a No answer returns before anything is
         ' changed.
         If wndCheckProtection(False) = Windows.Forms.DialogResult.No Then Exit Sub
@@ -218,7 +218,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub mnuStatusDisabled_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuStatusDisabled_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStatusDisabled.Click
         If wndCheckProtection(False) = Windows.Forms.DialogResult.No Then Exit Sub
 
         Dim i As Integer
@@ -278,7 +278,7 @@ Partial Public Class FrmMain
 
 #Region "View"
 
-    Private Sub mnuShowStatusBar_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuShowStatusBar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShowStatusBar.Click
         If wndCheckProtection(False) = Windows.Forms.DialogResult.No Then Exit Sub
 
         If mnuShowStatusBar.Checked = True Then
@@ -306,7 +306,7 @@ Partial Public Class FrmMain
         Refresh()
     End Sub
 
-    Private Sub mnuShowColumnHeaders_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuShowColumnHeaders_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShowColumnHeaders.Click
         If wndCheckProtection(False) = Windows.Forms.DialogResult.No Then Exit Sub
 
         If mnuShowColumnHeaders.Checked = True Then
@@ -342,7 +342,7 @@ Partial Public Class FrmMain
 
 #Region "Options"
 
-    Private Sub mnuAlwaysOnTop_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuAlwaysOnTop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAlwaysOnTop.Click
         If wndCheckProtection(False) = Windows.Forms.DialogResult.No Then Exit Sub
 
         If mnuAlwaysOnTop.Checked = True Then
@@ -356,7 +356,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub mnuNewInstance_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuNewInstance_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuNewInstance.Click
         ' Any failure while asking or spawning is swallowed without a message.
         Try
             If wndCheckProtection(False) = Windows.Forms.DialogResult.No Then Exit Sub
@@ -384,7 +384,7 @@ Partial Public Class FrmMain
 
 #Region "Start / Stop"
 
-    Private Sub mnuStart_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblStart.Click
+    Private Sub mnuStart_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblStart.Click, mnuStart.Click
         If wndCheckProtection(False) = Windows.Forms.DialogResult.No Then Exit Sub
 
         ' lblStart.Click also routes here, and the label stays clickable when the menu item is
@@ -427,7 +427,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub mnuStop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblStop.Click
+    Private Sub mnuStop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblStop.Click, mnuStop.Click
         If wndCheckProtection(False) = Windows.Forms.DialogResult.No Then Exit Sub
 
         If mnuStop.Enabled = False Then Exit Sub
@@ -444,15 +444,15 @@ Partial Public Class FrmMain
 
 #Region "System Tray"
 
-    Private Sub mnuOpenWnd_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuOpenWnd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOpenWnd.Click
         wndOpen()
     End Sub
 
-    Private Sub niSystemTray_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub niSystemTray_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles niSystemTray.MouseDoubleClick
         wndOpen()
     End Sub
 
-    Private Sub mnuExit_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuExit.Click, mnuExit2.Click
         Try
             If wndCheckProtection(False) = Windows.Forms.DialogResult.No Then Exit Sub
 
@@ -490,7 +490,7 @@ Partial Public Class FrmMain
 
 #Region "Toolbar"
 
-    Private Sub mnuOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblOptions.Click
+    Private Sub mnuOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblOptions.Click, mnuOptions.Click, mnuOptions2.Click
         If wndCheckProtection(False) = Windows.Forms.DialogResult.No Then Exit Sub
 
         If mnuOptions.Enabled = False Then Exit Sub

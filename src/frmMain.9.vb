@@ -195,7 +195,7 @@ Partial Public Class FrmMain
         wndResize()
     End Sub
     Private Sub pStatusBar_Paint(ByVal sender As Object, _
-                                 ByVal e As System.Windows.Forms.PaintEventArgs)
+                                 ByVal e As System.Windows.Forms.PaintEventArgs) Handles pStatusBar.Paint
         Try
             ' A minimized window can give the panel a zero size. A gradient brush built on an
             ' empty rectangle throws, so painting is skipped.

@@ -29,7 +29,7 @@ Partial Class FrmMessageBox
         Me.bNo = New System.Windows.Forms.Button
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.lblMessage = New System.Windows.Forms.Label
-        Me.CtlWidthLine1 = New ZaltazoCtl.ctlWidthLine
+        Me.CtlWidthLine1 = New ZALTAZO.ctlWidthLine
         CType(Me.pbImage, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()
@@ -134,5 +134,5 @@ Partial Class FrmMessageBox
     Friend WithEvents bNo As System.Windows.Forms.Button
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents lblMessage As System.Windows.Forms.Label
-    Friend WithEvents CtlWidthLine1 As ZaltazoCtl.ctlWidthLine
+    Friend WithEvents CtlWidthLine1 As ZALTAZO.ctlWidthLine
 End Class
