@@ -36,9 +36,9 @@ Public Class FrmAddControlling
 
                 Select Case modFiles.File_Extension(txtName.Text)
                     Case ""
-                        sThingy = modFiles.File_OnlyFilename(txtName.Text.Trim).ToLower & "." & modFiles.File_Extension(txtName.Text).ToLower()
-                    Case Else
                         sThingy = modFiles.File_OnlyFilename(txtName.Text.Trim).ToLower
+                    Case Else
+                        sThingy = modFiles.File_OnlyFilename(txtName.Text.Trim).ToLower & "." & modFiles.File_Extension(txtName.Text).ToLower()
                 End Select
 
                 newItem.ProcessName = sThingy
@@ -65,7 +65,7 @@ Public Class FrmAddControlling
             wndMain.lstvControlling.Items(intSelectedIndex).SubItems(3).Text = sState
             wndMain.wndSortIntoGroups()
 
-            If wndMain.bINSTANCE_CONTROLLING_ENGINE_Running = True And rbEnabled.Checked = True Then
+            If wndMain.bINSTANCE_CONTROLLING_ENGINE_Running = True Then
                 ' The live list is rebuilt from the rows so the edited values apply, and the
                 ' engine stops if the rebuilt list is empty.
                 wndMain.INSTANCE_CONTROLLING_ENGINE_DeleteList()

@@ -51,13 +51,13 @@ Public Class FrmAddMemory
             Else
                 wndMain.lstvMemory.Items(intSelectedIndex).SubItems(1).Text = File_Extension(txtName.Text).Trim
             End If
-            wndMain.lstvMemory.Items(intSelectedIndex).SubItems(2).Text = txtMemory.Value.ToString()
+            wndMain.lstvMemory.Items(intSelectedIndex).SubItems(2).Text = txtMemory.Value.ToString() & " MB"
             wndMain.lstvMemory.Items(intSelectedIndex).SubItems(3).Text = strRadioButtonIsEnabled
             ' Regroup only after all columns hold the new values.
             wndMain.wndSortIntoGroups()
 
-            'Restart the engine and add the new process if its enabled...
-            If (wndMain.bINSTANCE_MEMORY_ENGINE_Running = True) AndAlso (rbEnabled.Checked = True) Then
+            'Rebuild the engine's list from the edited rows...
+            If (wndMain.bINSTANCE_MEMORY_ENGINE_Running = True) Then
                 ' An edited entry rebuilds the whole engine list from the list view. If the
                 ' rebuilt list is empty, the engine is stopped.
                 wndMain.INSTANCE_MEMORY_ENGINE_DeleteList()

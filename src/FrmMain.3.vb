@@ -946,7 +946,8 @@ Partial Public Class FrmMain
         If Me.lstvControlling.Items.Count > 0 Then
             ' Each item is removed and re-added so that its group matches its status column
             ' (column 3 here).
-            For Each lvi As ListViewItem In Me.lstvControlling.Items
+            ' The loop runs over a copy, because the removals change the list's own items.
+            For Each lvi As ListViewItem In New ArrayList(Me.lstvControlling.Items)
                 Dim lvinew As ListViewItem = lvi
                 lvi.Remove()
                 If lvinew.SubItems(3).Text = "Enabled" Then lvinew.Group = lstvControlling.Groups(0)
@@ -957,7 +958,7 @@ Partial Public Class FrmMain
 
         ' Launching
         If Me.lstvLaunching.Items.Count > 0 Then
-            For Each lvi As ListViewItem In Me.lstvLaunching.Items
+            For Each lvi As ListViewItem In New ArrayList(Me.lstvLaunching.Items)
                 Dim lvinew As ListViewItem = lvi
                 lvi.Remove()
                 ' In the launching list the status is read from column 1.
@@ -969,7 +970,7 @@ Partial Public Class FrmMain
 
         ' Memory
         If Me.lstvMemory.Items.Count > 0 Then
-            For Each lvi As ListViewItem In Me.lstvMemory.Items
+            For Each lvi As ListViewItem In New ArrayList(Me.lstvMemory.Items)
                 Dim lvinew As ListViewItem = lvi
                 lvi.Remove()
                 ' In the memory list the status is read from column 3.

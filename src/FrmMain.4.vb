@@ -430,7 +430,7 @@ Partial Public Class FrmMain
             llNoLaunchingPrograms.Links.Add(98, 4, "install")
             llNoMemoryPrograms.Links.Add(98, 4, "install")
 
-            llNoHistory.Links.Add(162, 4, "enable")
+            llNoHistory.Links.Add(166, 4, "enable")
 
             llInstanceControlling.LinkColor = Color.White
             llInstanceLaunching.LinkColor = Color.White

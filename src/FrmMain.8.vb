@@ -322,9 +322,9 @@ Partial Public Class FrmMain
             strProgramLaunchedList = ""
             For a As Integer = 0 To Me.lstvLaunching.Items.Count - 1
                 strProgramName = Me.lstvLaunching.Items(a).Text
-                ' A program is relaunched only when no running copy of it is found. Column 2 holds
-                ' the path, column 3 the options, and column 4 the window state.
-                If Process_NumberOpen(strProgramName) = 0 Then
+                ' An Enabled row (column 1) is relaunched only when no running copy of it is found.
+                ' Column 2 holds the path, column 3 the options, and column 4 the window state.
+                If Me.lstvLaunching.Items(a).SubItems(1).Text = "Enabled" AndAlso Process_NumberOpen(strProgramName) = 0 Then
                     Dim strLaunchFilePath As String
                     Dim strLaunchOption As String
                     Dim strLaunchState As String

@@ -291,12 +291,7 @@ Public Class clsEncryption
         ' Version 1
         ' Split the string in half then switch the ends
         '
-        ' NOTE:
-        ' Bit of an anomoly here but I'll leave the
-        ' logic as is because of the odd and even
-        ' conditions
-        '
-        Dim intLen As Integer = Len(strText) / 2
+        Dim intLen As Integer = Len(strText) \ 2
         Dim strLeft, strRight, strMiddle As String
 
         ' Keep length of strString, used to put the string back together

@@ -30,8 +30,8 @@ Public Class clsXML_ListView
 
 #Region "Instance Methods"
     ''' <summary>
-    ''' Writes one Item element a row, holding one Column element for the row's text and each
-    ''' sub-item in column order. The file is overwritten.
+    ''' Writes one Item element a row, holding one Column element (its Text attribute) for the
+    ''' row's text and each sub-item in column order. The file is overwritten.
     ''' </summary>
     Public Sub Write(ByVal bSelectedOnly As Boolean)
         Dim xmlDoc As New XmlDocument
@@ -49,7 +49,7 @@ Public Class clsXML_ListView
                 oItem = xmlDoc.CreateElement("Item")
                 For Each lvsi As ListViewItem.ListViewSubItem In lvi.SubItems
                     oColumn = xmlDoc.CreateElement("Column")
-                    oColumn.InnerText = lvsi.Text
+                    oColumn.SetAttribute("Text", lvsi.Text)
                     oItem.AppendChild(oColumn)
                 Next
                 oRoot.AppendChild(oItem)
@@ -77,9 +77,9 @@ Public Class clsXML_ListView
             If intCount <> -1 AndAlso intRead >= intCount Then Exit For
 
             Dim oColumns As XmlNodeList = oItem.SelectNodes("Column")
-            lvi = New ListViewItem(oColumns(0).InnerText)
+            lvi = New ListViewItem(oColumns(0).Attributes.GetNamedItem("Text").Value)
             For i As Integer = 1 To oColumns.Count - 1
-                lvi.SubItems.Add(oColumns(i).InnerText)
+                lvi.SubItems.Add(oColumns(i).Attributes.GetNamedItem("Text").Value)
             Next
             List.Items.Add(lvi)
             intRead += 1

@@ -246,6 +246,14 @@ Module modMain
                 .ttToolTip.Active = False
             End If
 
+            'Saved password and hint
+            If oXML.Read("Settings", "Password", "") <> "" Then
+                Dim oEN As New clsEncryption
+                oEN.Data = oXML.Read("Settings", "Password", "")
+                .strPassword = oEN.Decrypt()
+                .strPasswordHint = oXML.Read("Settings", "PasswordHint", "")
+            End If
+
             'Lock list
             If CBool(oXML.Read("Settings", "LockList", "0")) = True Then
                 .mnuLock.Checked = True
