@@ -48,6 +48,11 @@ Public Module TestApp
     ''' engines and empties the lists, so each test begins from a fresh start.
     ''' </summary>
     Public Sub StartMain()
+        If wndMain.IsDisposed Then
+            ' A test closed the main window, as File > Exit does: start a new one.
+            wndMain = New FrmMain
+            bStarted = False
+        End If
         If Not bStarted Then
             oXML.Filename = Folder & "\settings.xml"
             oXML.Delete()

@@ -1,0 +1,74 @@
+Public Class PasswordTests
+
+    Private Shared Sub CreatePassword(ByVal strPassword As String, ByVal strHint As String, ByVal bSave As Boolean)
+        Dim oCreate As New FrmCreatePassword
+        oCreate.Show()
+        oCreate.txtPassword1.Text = strPassword
+        oCreate.txtPassword2.Text = strPassword
+        oCreate.txtHint.Text = strHint
+        oCreate.chkSave.Checked = bSave
+        oCreate.bFinish.PerformClick()
+    End Sub
+
+    ''' <summary>What a restart keeps: modMain.Settings is the start-up reading.</summary>
+    Private Shared Sub Restart()
+        wndMain.strPassword = ""
+        wndMain.strPasswordHint = ""
+        modMain.Settings()
+    End Sub
+
+    <Fact>
+    Public Sub ASavedPasswordAndHintComeBackAfterARestart()
+        RunUi(Sub()
+                  StartMain()
+                  For intLength As Integer = 4 To 14
+                      Dim strPassword As String = "secretpasswords".Substring(0, intLength)
+                      CreatePassword(strPassword, "hint " & intLength, True)
+                      Restart()
+                      Assert.Equal(strPassword, wndMain.strPassword)
+                      Assert.Equal("hint " & intLength, wndMain.strPasswordHint)
+                  Next
+
+                  CreatePassword("notsaved", "no hint", False)
+                  Restart()
+                  Assert.Equal("", wndMain.strPassword)
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EnterPasswordAcceptsOnlyTheRestoredPassword()
+        RunUi(Sub()
+                  StartMain()
+                  CreatePassword("letmein", "", True)
+                  Restart()
+
+                  For Each strTyped As String In {"letmein", "wrongone"}
+                      Dim strEntered As String = strTyped
+                      Dim oHandler As EventHandler = Sub(sender, e)
+                                                         Dim oEnter As FrmEnterPassword = TryCast(sender, FrmEnterPassword)
+                                                         If oEnter Is Nothing Then Exit Sub
+                                                         oEnter.txtPassword.Text = strEntered
+                                                         ' A refused password shows an error box; then the dialog is closed.
+                                                         AnswerNextDialog(DialogResult.OK)
+                                                         oEnter.bFinish.PerformClick()
+                                                         If oEnter.Visible Then oEnter.bClose.PerformClick()
+                                                     End Sub
+                      Dim oWatch As New Windows.Forms.Timer With {.Interval = 100}
+                      AddHandler oWatch.Tick, Sub()
+                                                  For Each oForm As Form In Application.OpenForms
+                                                      If TypeOf oForm Is FrmEnterPassword AndAlso oForm.Visible Then
+                                                          oWatch.Stop()
+                                                          oHandler(oForm, EventArgs.Empty)
+                                                          Exit For
+                                                      End If
+                                                  Next
+                                              End Sub
+                      oWatch.Start()
+                      Dim eResult As DialogResult = wndMain.wndCheckProtection(True)
+                      oWatch.Stop()
+                      Assert.Equal(If(strTyped = "letmein", DialogResult.Yes, DialogResult.No), eResult)
+                  Next
+              End Sub)
+    End Sub
+
+End Class
