@@ -17,16 +17,18 @@ Public Class FrmFindProgram
         Dim strPath As String
 
         For Each p As Process In Process.GetProcesses
-            strName = p.ProcessName
+            strName = ""
             strPath = ""
-            ' Some processes refuse their module to this program; such a row has no path.
+            ' Some processes refuse their module to this program, so such a row has no path; one
+            ' that ends while the list is read has no name either, and is left out.
             Try
+                strName = p.ProcessName
                 strName = p.MainModule.ModuleName
                 strPath = p.MainModule.FileName
             Catch ex As Exception
             End Try
 
-            lstvPrograms.Items.Add(strName).SubItems.Add(strPath)
+            If strName <> "" Then lstvPrograms.Items.Add(strName).SubItems.Add(strPath)
         Next
     End Sub
 
