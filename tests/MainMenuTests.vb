@@ -48,6 +48,20 @@ Public Class MainMenuTests
     End Sub
 
     <Fact>
+    Public Sub OptionsFinishStoresTheChoices()
+        RunUi(Sub()
+                  StartMain()
+                  oXML.Write("Settings", "RememberHistory", "0")
+                  Dim oOptions As New FrmOptions
+                  oOptions.Show()
+                  Assert.False(oOptions.chkRememberHistory.Checked)
+                  oOptions.chkRememberHistory.Checked = True
+                  oOptions.bFinish.PerformClick()
+                  Assert.True(CBool(oXML.Read("Settings", "RememberHistory", "0")))
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ExitWithAnEngineRunningSavesTheListsAndCloses()
         RunUi(Sub()
                   StartMain()
