@@ -44,24 +44,16 @@ Public Class PasswordTests
 
                   For Each strTyped As String In {"letmein", "wrongone"}
                       Dim strEntered As String = strTyped
-                      Dim oHandler As EventHandler = Sub(sender, e)
-                                                         Dim oEnter As FrmEnterPassword = TryCast(sender, FrmEnterPassword)
-                                                         If oEnter Is Nothing Then Exit Sub
-                                                         oEnter.txtPassword.Text = strEntered
-                                                         ' A refused password shows an error box; then the dialog is closed.
-                                                         AnswerNextDialog(DialogResult.OK)
-                                                         oEnter.bFinish.PerformClick()
-                                                         If oEnter.Visible Then oEnter.bClose.PerformClick()
-                                                     End Sub
                       Dim oWatch As New Windows.Forms.Timer With {.Interval = 100}
                       AddHandler oWatch.Tick, Sub()
-                                                  For Each oForm As Form In Application.OpenForms
-                                                      If TypeOf oForm Is FrmEnterPassword AndAlso oForm.Visible Then
-                                                          oWatch.Stop()
-                                                          oHandler(oForm, EventArgs.Empty)
-                                                          Exit For
-                                                      End If
-                                                  Next
+                                                  Dim oEnter As FrmEnterPassword = Application.OpenForms.OfType(Of FrmEnterPassword).FirstOrDefault(Function(f) f.Visible)
+                                                  If oEnter Is Nothing Then Exit Sub
+                                                  oWatch.Stop()
+                                                  oEnter.txtPassword.Text = strEntered
+                                                  ' A refused password shows an error box; then the dialog is closed.
+                                                  AnswerNextDialog(DialogResult.OK)
+                                                  oEnter.bFinish.PerformClick()
+                                                  If oEnter.Visible Then oEnter.bClose.PerformClick()
                                               End Sub
                       oWatch.Start()
                       Dim eResult As DialogResult = wndMain.wndCheckProtection(True)
