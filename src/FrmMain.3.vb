@@ -680,7 +680,7 @@ Partial Public Class FrmMain
         ' Declarations.
         Dim MemoryUse As Integer = 0
 
-        ' Any failure during the search returns 0 for the whole search, not a partial maximum.
+        ' Only a failure to list the processes returns 0 for the whole search.
         Try
 
             ' Variables
@@ -694,54 +694,60 @@ Partial Public Class FrmMain
 
             ' Does the process name contain the extension.
             For Each p As Process In oPRO
+                ' A process that ends while the list is read, or whose module or memory can't
+                ' be read, is left out, and the scan goes on with the others.
+                Try
 
-                ' With no extension, only the name is compared. Process.ProcessName carries no
-                ' extension, so "notepad" matches every notepad process wherever it runs from.
-                If File_Extension(strProcessName).Trim = "" Then
+                    ' With no extension, only the name is compared. Process.ProcessName carries no
+                    ' extension, so "notepad" matches every notepad process wherever it runs from.
+                    If File_Extension(strProcessName).Trim = "" Then
 
-                    ' NO: Only compare the name.
-                    If p.ProcessName.ToLower = strProcessName.ToLower Then
+                        ' NO: Only compare the name.
+                        If p.ProcessName.ToLower = strProcessName.ToLower Then
 
-                        ' Force to do some application update events so the program does not lock up when the search takes time.
-                        Application.DoEvents()
+                            ' Force to do some application update events so the program does not lock up when the search takes time.
+                            Application.DoEvents()
 
-                        ' Get memory.
-                        If p.WorkingSet64 > MemoryUse Then
-                            ' CInt throws for a working set above Integer.MaxValue bytes (about 2
-                            ' GB), and the Catch then returns 0.
-                            MemoryUse = CInt(p.WorkingSet64)
-                        End If
-
-                    End If
-
-                Else
-
-                    ' Yes: Only compare with it.
-                    If p.ProcessName.ToLower = Strings.Left(strProcessName.ToLower, p.ProcessName.Length) Then
-
-                        ' Force to do some application update events so the program does not lock up when the search takes time.
-                        Application.DoEvents()
-
-                        ' Get memory.
-                        oMOD = p.MainModule
-                        ' Reading MainModule can throw for processes this program may not inspect.
-                        ' The Catch then gives up the whole search.
-                        strFileName = oMOD.FileName
-                        strModuleName = oMOD.ModuleName
-
-                        ' The name test above only compares the process name with the same number
-                        ' of leading characters: "notepad" against "notepad.exe" compares
-                        ' "notepad". A shorter name such as "note" also passes that test, so the
-                        ' module name, extension included, decides the match.
-                        If strModuleName.ToLower = strProcessName.ToLower Then
+                            ' Get memory.
                             If p.WorkingSet64 > MemoryUse Then
+                                ' CInt throws for a working set above Integer.MaxValue bytes (about 2
+                                ' GB), and that process is then left out.
                                 MemoryUse = CInt(p.WorkingSet64)
                             End If
+
+                        End If
+
+                    Else
+
+                        ' Yes: Only compare with it.
+                        If p.ProcessName.ToLower = Strings.Left(strProcessName.ToLower, p.ProcessName.Length) Then
+
+                            ' Force to do some application update events so the program does not lock up when the search takes time.
+                            Application.DoEvents()
+
+                            ' Get memory.
+                            oMOD = p.MainModule
+                            ' Reading MainModule can throw for processes this program may not inspect.
+                            ' Such a process is left out.
+                            strFileName = oMOD.FileName
+                            strModuleName = oMOD.ModuleName
+
+                            ' The name test above only compares the process name with the same number
+                            ' of leading characters: "notepad" against "notepad.exe" compares
+                            ' "notepad". A shorter name such as "note" also passes that test, so the
+                            ' module name, extension included, decides the match.
+                            If strModuleName.ToLower = strProcessName.ToLower Then
+                                If p.WorkingSet64 > MemoryUse Then
+                                    MemoryUse = CInt(p.WorkingSet64)
+                                End If
+                            End If
+
                         End If
 
                     End If
 
-                End If
+                Catch exProcess As Exception
+                End Try
 
             Next
 
@@ -779,50 +785,56 @@ Partial Public Class FrmMain
 
             ' Does the process name contain the extension.
             For Each p As Process In oPRO
+                ' A process that ends while the list is read, or whose module can't be read,
+                ' is not counted, and the scan goes on with the others.
+                Try
 
-                If File_Extension(strProcessName).Trim = "" Then
+                    If File_Extension(strProcessName).Trim = "" Then
 
-                    ' NO: Only compare the name.
-                    If p.ProcessName.ToLower = strProcessName.ToLower Then
+                        ' NO: Only compare the name.
+                        If p.ProcessName.ToLower = strProcessName.ToLower Then
 
-                        ' Force to do some application update events so the program does not lock up when the search takes time.
-                        Application.DoEvents()
+                            ' Force to do some application update events so the program does not lock up when the search takes time.
+                            Application.DoEvents()
 
-                        ' Add to open.
-                        intOpen += 1
-
-                    End If
-
-                Else
-
-                    ' Yes: Only compare with it.
-                    If p.ProcessName.ToLower = Strings.Left(strProcessName.ToLower, p.ProcessName.Length) Then
-
-                        ' Force to do some application update events so the program does not lock up when the search takes time.
-                        Application.DoEvents()
-
-                        ' Get modules.
-                        oMOD = p.MainModule
-                        ' MainModule can throw for processes this program may not inspect. The
-                        ' Catch then returns 0 instead of a partial count.
-                        strFileName = oMOD.FileName
-                        strModuleName = oMOD.ModuleName
-
-                        ' The full module name, e.g. "notepad.exe", must match. The prefix test
-                        ' only narrows the candidates.
-                        If strModuleName.ToLower = strProcessName.ToLower Then
                             ' Add to open.
                             intOpen += 1
+
+                        End If
+
+                    Else
+
+                        ' Yes: Only compare with it.
+                        If p.ProcessName.ToLower = Strings.Left(strProcessName.ToLower, p.ProcessName.Length) Then
+
+                            ' Force to do some application update events so the program does not lock up when the search takes time.
+                            Application.DoEvents()
+
+                            ' Get modules.
+                            oMOD = p.MainModule
+                            ' MainModule can throw for processes this program may not inspect. Such
+                            ' a process is not counted.
+                            strFileName = oMOD.FileName
+                            strModuleName = oMOD.ModuleName
+
+                            ' The full module name, e.g. "notepad.exe", must match. The prefix test
+                            ' only narrows the candidates.
+                            If strModuleName.ToLower = strProcessName.ToLower Then
+                                ' Add to open.
+                                intOpen += 1
+                            End If
+
                         End If
 
                     End If
 
-                End If
+                Catch exProcess As Exception
+                End Try
 
             Next
 
-            ' A count of 0 from the Catch below looks the same as "none running", so a failed scan
-            ' never triggers the over-limit prompt.
+            ' A count of 0 from the Catch below, where the processes could not be listed, looks
+            ' the same as "none running", so a failed scan never triggers the over-limit prompt.
             Return intOpen
 
         Catch ex As Exception

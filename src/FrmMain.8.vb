@@ -128,41 +128,46 @@ Partial Public Class FrmMain
             pss = System.Diagnostics.Process.GetProcesses
             For Each ps In pss
                 Application.DoEvents()
-                ' Any process whose name contains this program's own assembly name is skipped, so
-                ' the program never lists itself.
-                If InStr(ps.ProcessName.ToLower, My.Application.Info.AssemblyName.ToLower) = 0 Then
-                    Try
-                        ' Reading MainModule can throw for processes this program may not inspect;
-                        ' the name then falls back to ProcessName.
-                        mMods = ps.MainModule
-                        strProcessName = mMods.ModuleName
-                    Catch
-                        strProcessName = ""
-                    End Try
-                    If strProcessName = "" Then strProcessName = ps.ProcessName
-                    ' A process is listed only when Process_NumberOpen finds at least one copy
-                    ' under that name.
-                    intTotalProcessesOpen = Process_NumberOpen(strProcessName)
-                    If intTotalProcessesOpen > 0 Then
-                        ' Rows are added as Enabled only when the setting allows it and the engine
-                        ' is stopped, so a running engine never picks up a batch of new rows.
-                        If CBool(oXML.Read("Settings", "EnableOnInstallPrograms", "0")) = True AndAlso bINSTANCE_CONTROLLING_ENGINE_Running = False Then
-                            ' When the name has no extension, an empty string is stored in the
-                            ' extension column.
-                            If File_Extension(strProcessName) = "" Then
-                                INSTANCE_CONTROLLING_Add(strProcessName.Trim, "", intTotalProcessesOpen.ToString, "Enabled")
+                ' A process that ends while the list is read is left out, and the others are
+                ' still listed.
+                Try
+                    ' Any process whose name contains this program's own assembly name is skipped, so
+                    ' the program never lists itself.
+                    If InStr(ps.ProcessName.ToLower, My.Application.Info.AssemblyName.ToLower) = 0 Then
+                        Try
+                            ' Reading MainModule can throw for processes this program may not inspect;
+                            ' the name then falls back to ProcessName.
+                            mMods = ps.MainModule
+                            strProcessName = mMods.ModuleName
+                        Catch
+                            strProcessName = ""
+                        End Try
+                        If strProcessName = "" Then strProcessName = ps.ProcessName
+                        ' A process is listed only when Process_NumberOpen finds at least one copy
+                        ' under that name.
+                        intTotalProcessesOpen = Process_NumberOpen(strProcessName)
+                        If intTotalProcessesOpen > 0 Then
+                            ' Rows are added as Enabled only when the setting allows it and the engine
+                            ' is stopped, so a running engine never picks up a batch of new rows.
+                            If CBool(oXML.Read("Settings", "EnableOnInstallPrograms", "0")) = True AndAlso bINSTANCE_CONTROLLING_ENGINE_Running = False Then
+                                ' When the name has no extension, an empty string is stored in the
+                                ' extension column.
+                                If File_Extension(strProcessName) = "" Then
+                                    INSTANCE_CONTROLLING_Add(strProcessName.Trim, "", intTotalProcessesOpen.ToString, "Enabled")
+                                Else
+                                    INSTANCE_CONTROLLING_Add(strProcessName.Trim, File_Extension(strProcessName).Trim.ToLower, intTotalProcessesOpen.ToString, "Enabled")
+                                End If
                             Else
-                                INSTANCE_CONTROLLING_Add(strProcessName.Trim, File_Extension(strProcessName).Trim.ToLower, intTotalProcessesOpen.ToString, "Enabled")
-                            End If
-                        Else
-                            If File_Extension(strProcessName) = "" Then
-                                INSTANCE_CONTROLLING_Add(strProcessName.Trim, "", intTotalProcessesOpen.ToString, "Disabled")
-                            Else
-                                INSTANCE_CONTROLLING_Add(strProcessName.Trim, File_Extension(strProcessName).Trim.ToLower, intTotalProcessesOpen.ToString, "Disabled")
+                                If File_Extension(strProcessName) = "" Then
+                                    INSTANCE_CONTROLLING_Add(strProcessName.Trim, "", intTotalProcessesOpen.ToString, "Disabled")
+                                Else
+                                    INSTANCE_CONTROLLING_Add(strProcessName.Trim, File_Extension(strProcessName).Trim.ToLower, intTotalProcessesOpen.ToString, "Disabled")
+                                End If
                             End If
                         End If
                     End If
-                End If
+                Catch exProcess As Exception
+                End Try
             Next
 
         ElseIf mnuSectionInstanceLaunching.Checked = True Then
@@ -174,23 +179,28 @@ Partial Public Class FrmMain
             pss = System.Diagnostics.Process.GetProcesses
             For Each ps In pss
                 Application.DoEvents()
-                If InStr(ps.ProcessName.ToLower, My.Application.Info.AssemblyName.ToLower) = 0 Then
-                    Try
-                        MainMod = ps.MainModule
-                        strFilePath = MainMod.FileName
-                    Catch ex
-                        strFilePath = ""
-                    End Try
-                    ' A process whose path could not be read is skipped, because a relaunch needs
-                    ' the full file path.
-                    If strFilePath.Length > 0 Then
-                        If CBool(oXML.Read("Settings", "EnableOnInstallPrograms", "0")) = True AndAlso bINSTANCE_LAUNCHING_ENGINE_Running = False Then
-                            INSTANCE_LAUNCHING_Add(strFilePath, "", "Enabled", "Normal")
-                        Else
-                            INSTANCE_LAUNCHING_Add(strFilePath, "", "Disabled", "Normal")
+                ' A process that ends while the list is read is left out, and the others are
+                ' still listed.
+                Try
+                    If InStr(ps.ProcessName.ToLower, My.Application.Info.AssemblyName.ToLower) = 0 Then
+                        Try
+                            MainMod = ps.MainModule
+                            strFilePath = MainMod.FileName
+                        Catch ex
+                            strFilePath = ""
+                        End Try
+                        ' A process whose path could not be read is skipped, because a relaunch needs
+                        ' the full file path.
+                        If strFilePath.Length > 0 Then
+                            If CBool(oXML.Read("Settings", "EnableOnInstallPrograms", "0")) = True AndAlso bINSTANCE_LAUNCHING_ENGINE_Running = False Then
+                                INSTANCE_LAUNCHING_Add(strFilePath, "", "Enabled", "Normal")
+                            Else
+                                INSTANCE_LAUNCHING_Add(strFilePath, "", "Disabled", "Normal")
+                            End If
                         End If
                     End If
-                End If
+                Catch exProcess As Exception
+                End Try
             Next
 
         ElseIf mnuSectionInstanceMemory.Checked = True Then
@@ -203,37 +213,42 @@ Partial Public Class FrmMain
             pss = System.Diagnostics.Process.GetProcesses
             For Each ps In pss
                 Application.DoEvents()
-                If InStr(ps.ProcessName.ToLower, My.Application.Info.AssemblyName.ToLower) = 0 Then
-                    Try
-                        mMods = ps.MainModule
-                        strProcessName = mMods.ModuleName
-                    Catch
-                        strProcessName = ""
-                    End Try
-                    If strProcessName = "" Then strProcessName = ps.ProcessName
-                    ' WorkingSet64 is in bytes, so this gives KB; the next test shows the value in
-                    ' MB, with two decimals below 1 MB and whole MB above it. For example, 512 KB
-                    ' shows as 0.5 and 204800 KB shows as 200.
-                    intProcessMemory = CInt(ps.WorkingSet64 / 1024)
-                    If intProcessMemory / 1024 < 1 Then
-                        strProcessMemory = CStr(Math.Round(intProcessMemory / 1024, 2, MidpointRounding.AwayFromZero))
-                    Else
-                        strProcessMemory = CStr(Math.Round(intProcessMemory / 1024, 0, MidpointRounding.AwayFromZero))
-                    End If
-                    If CBool(oXML.Read("Settings", "EnableOnInstallPrograms", "0")) = True AndAlso bINSTANCE_MEMORY_ENGINE_Running = False Then
-                        If File_Extension(strProcessName) = "" Then
-                            INSTANCE_MEMORY_Add(strProcessName.Trim, "", strProcessMemory, "Enabled")
+                ' A process that ends while the list is read is left out, and the others are
+                ' still listed.
+                Try
+                    If InStr(ps.ProcessName.ToLower, My.Application.Info.AssemblyName.ToLower) = 0 Then
+                        Try
+                            mMods = ps.MainModule
+                            strProcessName = mMods.ModuleName
+                        Catch
+                            strProcessName = ""
+                        End Try
+                        If strProcessName = "" Then strProcessName = ps.ProcessName
+                        ' WorkingSet64 is in bytes, so this gives KB; the next test shows the value in
+                        ' MB, with two decimals below 1 MB and whole MB above it. For example, 512 KB
+                        ' shows as 0.5 and 204800 KB shows as 200.
+                        intProcessMemory = CInt(ps.WorkingSet64 / 1024)
+                        If intProcessMemory / 1024 < 1 Then
+                            strProcessMemory = CStr(Math.Round(intProcessMemory / 1024, 2, MidpointRounding.AwayFromZero))
                         Else
-                            INSTANCE_MEMORY_Add(strProcessName.Trim, File_Extension(strProcessName).Trim.ToLower, strProcessMemory, "Enabled")
+                            strProcessMemory = CStr(Math.Round(intProcessMemory / 1024, 0, MidpointRounding.AwayFromZero))
                         End If
-                    Else
-                        If File_Extension(strProcessName) = "" Then
-                            INSTANCE_MEMORY_Add(strProcessName.Trim, "", strProcessMemory, "Disabled")
+                        If CBool(oXML.Read("Settings", "EnableOnInstallPrograms", "0")) = True AndAlso bINSTANCE_MEMORY_ENGINE_Running = False Then
+                            If File_Extension(strProcessName) = "" Then
+                                INSTANCE_MEMORY_Add(strProcessName.Trim, "", strProcessMemory, "Enabled")
+                            Else
+                                INSTANCE_MEMORY_Add(strProcessName.Trim, File_Extension(strProcessName).Trim.ToLower, strProcessMemory, "Enabled")
+                            End If
                         Else
-                            INSTANCE_MEMORY_Add(strProcessName.Trim, File_Extension(strProcessName).Trim.ToLower, strProcessMemory, "Disabled")
+                            If File_Extension(strProcessName) = "" Then
+                                INSTANCE_MEMORY_Add(strProcessName.Trim, "", strProcessMemory, "Disabled")
+                            Else
+                                INSTANCE_MEMORY_Add(strProcessName.Trim, File_Extension(strProcessName).Trim.ToLower, strProcessMemory, "Disabled")
+                            End If
                         End If
                     End If
-                End If
+                Catch exProcess As Exception
+                End Try
             Next
 
         End If

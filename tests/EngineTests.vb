@@ -145,4 +145,46 @@ Public Class EngineTests
               End Sub)
     End Sub
 
+    <Fact>
+    Public Sub InstallProgramsListsTheRunningProgramsButNotThisProgram()
+        RunUi(Sub()
+                  StartMain()
+                  Try
+                      StartChild(ChildProgram("zt_installed"))
+                      StartChild(ChildProgram("ZALTAZO"))
+                      wndMain.mnuSectionInstanceControlling.PerformClick()
+                      wndMain.mnuInstallPrograms.PerformClick()
+
+                      Dim strNames = wndMain.lstvControlling.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+                      Assert.Contains("zt_installed", strNames)
+                      Assert.DoesNotContain("ZALTAZO", strNames)
+                  Finally
+                      EndChildren("zt_installed", "ZALTAZO")
+                  End Try
+              End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A process that ends while the processes are counted is left out and the others are still
+    ''' counted: the DoEvents after the first match ends a process that comes later in the list.
+    ''' </summary>
+    <Fact>
+    Public Sub AProcessThatEndsDuringTheCountIsLeftOut()
+        RunUi(Sub()
+                  StartMain()
+                  Try
+                      StartChild(ChildProgram("zt_counted"))
+                      Dim oEnding As Process = StartChild(ChildProgram("zt_ending"))
+                      wndMain.BeginInvoke(CType(Sub()
+                                                    oEnding.Kill()
+                                                    oEnding.WaitForExit()
+                                                End Sub, MethodInvoker))
+                      Assert.Equal(1, wndMain.Process_NumberOpen("zt_counted"))
+                      Assert.True(oEnding.HasExited)
+                  Finally
+                      EndChildren("zt_counted", "zt_ending")
+                  End Try
+              End Sub)
+    End Sub
+
 End Class
