@@ -113,7 +113,7 @@ Public Class FrmAddControlling
         End If
 
         ' Only adds are checked, because an edited row would match its own name.
-        If modControls.ListView_FindItem(wndMain.lstvControlling, txtName.Text, 0, False, False, False) = True And intSelectedIndex = -1 Then
+        If modControls.ListView_FindItem(wndMain.lstvControlling, modFiles.File_OnlyFilename(txtName.Text.Trim), 0, False, False, False) = True And intSelectedIndex = -1 Then
             'status is found
             sMsg = "The process you have entered is already available in the list." & vbNewLine & vbNewLine
             sMsg &= "This function will not continue." & vbNewLine

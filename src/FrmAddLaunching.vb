@@ -155,7 +155,8 @@ Exit_Sub:
         Dim oFind As New FrmFindProgram()
         oFind.oView = FrmFindProgram.View.All
         oFind.ShowDialog()
-        txtName.Text = oFind.Path
+        ' Cancel leaves the typed path unchanged.
+        If oFind.ProcessName <> "" Then txtName.Text = oFind.Path
         oFind = Nothing
     End Sub
 

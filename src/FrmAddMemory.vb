@@ -104,7 +104,7 @@ Public Class FrmAddMemory
         End If
 
         ' The duplicate check runs only when adding, so an edit may keep its own name.
-        If (ListView_FindItem(wndMain.lstvMemory, txtName.Text, 0, False, False, False) = True) AndAlso (intSelectedIndex = -1) Then
+        If (ListView_FindItem(wndMain.lstvMemory, File_OnlyFilename(txtName.Text.Trim), 0, False, False, False) = True) AndAlso (intSelectedIndex = -1) Then
             strMessage = "The process you have entered is already available in the list." & vbNewLine & vbNewLine
             strMessage = strMessage & "This function will not continue." & vbNewLine
             wndMain.wndMessage(strMessage, "Add Program Error")

@@ -1007,10 +1007,11 @@ Partial Public Class FrmMain
 
         Me.lstvControlling.Groups.Add(lvgroupEnabled)
         Me.lstvControlling.Groups.Add(lvgroupDisabled)
-        Me.lstvLaunching.Groups.Add(lvgroupEnabled)
-        Me.lstvLaunching.Groups.Add(lvgroupDisabled)
-        Me.lstvMemory.Groups.Add(lvgroupEnabled)
-        Me.lstvMemory.Groups.Add(lvgroupDisabled)
+        ' A group belongs to one list, so the other two lists get groups of their own.
+        Me.lstvLaunching.Groups.Add(lvgroupEnabled.Name, lvgroupEnabled.Header)
+        Me.lstvLaunching.Groups.Add(lvgroupDisabled.Name, lvgroupDisabled.Header)
+        Me.lstvMemory.Groups.Add(lvgroupEnabled.Name, lvgroupEnabled.Header)
+        Me.lstvMemory.Groups.Add(lvgroupDisabled.Name, lvgroupDisabled.Header)
 
     End Sub
 

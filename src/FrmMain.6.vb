@@ -80,6 +80,8 @@ Partial Public Class FrmMain
                 lstvControlling.AllowDrop = False
                 mnuStatusEnabled.Checked = False
                 mnuStatusDisabled.Checked = False
+                mnuStatusEnabled.Enabled = False
+                mnuStatusDisabled.Enabled = False
             Else
                 'Unlocked - enable all
                 mnuAdd.Enabled = True
@@ -263,6 +265,8 @@ Partial Public Class FrmMain
                 lstvLaunching.AllowDrop = False
                 mnuStatusEnabled.Checked = False
                 mnuStatusDisabled.Checked = False
+                mnuStatusEnabled.Enabled = False
+                mnuStatusDisabled.Enabled = False
             Else
                 'Unlocked - enable all
                 mnuAdd.Enabled = True
@@ -411,6 +415,8 @@ Partial Public Class FrmMain
                 lstvMemory.AllowDrop = False
                 mnuStatusEnabled.Checked = False
                 mnuStatusDisabled.Checked = False
+                mnuStatusEnabled.Enabled = False
+                mnuStatusDisabled.Enabled = False
             Else
                 'Unlocked - enable all
                 mnuAdd.Enabled = True

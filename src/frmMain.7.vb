@@ -287,21 +287,16 @@ Partial Public Class FrmMain
             ' Settings are stored as "0" or "1" strings. Reads elsewhere compare them to True
             ' through VB's implicit conversion, so the value must stay numeric.
             oXML.Write("Settings", "ShowStatusBar", "0")
-
-            ' Each panel fills the client area below its top edge with an 8 pixel margin. For
-            ' example, with a client height of 600, Top 80 and a 22 pixel status bar, the height
-            ' is 600 - 80 - 22 - 8 = 490, or 512 with the bar hidden. Only the controlling and
-            ' launching panels are resized here.
-            pInstanceControlling.Height = Me.ClientSize.Height - pInstanceControlling.Top - 8
-            pInstanceLaunching.Height = Me.ClientSize.Height - pInstanceLaunching.Top - 8
         Else
             mnuShowStatusBar.Checked = True
             pStatusBar.Visible = True
             oXML.Write("Settings", "ShowStatusBar", "1")
-
-            pInstanceControlling.Height = Me.ClientSize.Height - pInstanceControlling.Top - pStatusBar.Height - 8
-            pInstanceLaunching.Height = Me.ClientSize.Height - pInstanceLaunching.Top - pStatusBar.Height - 8
         End If
+
+        ' Each of the four panels fills the client area below its top edge with an 8 pixel
+        ' margin. For example, with a client height of 600, Top 80 and a 22 pixel status bar, the
+        ' height is 600 - 80 - 22 - 8 = 490, or 512 with the bar hidden.
+        wndResize()
 
         Refresh()
     End Sub

@@ -77,4 +77,28 @@ Public Class AddDialogTests
               End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A listed program typed again with its extension is refused with a message, and the name
+    ''' stays in the box.
+    ''' </summary>
+    <Fact>
+    Public Sub AListedProgramTypedWithItsExtensionIsRefused()
+        RunUi(Sub()
+                  StartMain()
+                  wndMain.INSTANCE_CONTROLLING_Add("zt_twice", "bin", "1", "Enabled")
+                  wndMain.INSTANCE_MEMORY_Add("zt_twice", "bin", "10", "Enabled")
+                  For Each oAdd As Form In {New FrmAddControlling, New FrmAddMemory}
+                      oAdd.Show()
+                      Dim txtName As Control = oAdd.Controls.Find("txtName", True)(0)
+                      txtName.Text = "zt_twice.bin"
+                      AnswerNextDialog(DialogResult.OK)
+                      CType(oAdd.Controls.Find("bAdd", True)(0), Button).PerformClick()
+                      Assert.Equal("zt_twice.bin", txtName.Text)
+                      oAdd.Close()
+                  Next
+                  Assert.Equal(1, wndMain.lstvControlling.Items.Count)
+                  Assert.Equal(1, wndMain.lstvMemory.Items.Count)
+              End Sub)
+    End Sub
+
 End Class

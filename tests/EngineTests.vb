@@ -130,10 +130,14 @@ Public Class EngineTests
                       wndMain.mnuSectionInstanceLaunching.PerformClick()
                       wndMain.mnuLock.Checked = True
                       wndMain.INSTANCE_LAUNCHING_Add("/tmp/zt_locked", "", "Disabled")
+                      wndMain.lstvLaunching.Items(0).Selected = True
+                      wndMain.tmrTimer_Tick(Nothing, EventArgs.Empty)
+                      Assert.True(wndMain.mnuStatusEnabled.Enabled)
                       wndMain.INSTANCE_LAUNCHING_ENGINE_Start()
                       wndMain.tmrTimer_Tick(Nothing, EventArgs.Empty)
                       Assert.False(wndMain.mnuAdd.Enabled)
                       Assert.False(wndMain.mnuInstallPrograms.Enabled)
+                      Assert.False(wndMain.mnuStatusEnabled.Enabled Or wndMain.mnuStatusDisabled.Enabled)
 
                       wndMain.INSTANCE_LAUNCHING_ENGINE_Stop()
                       wndMain.tmrTimer_Tick(Nothing, EventArgs.Empty)

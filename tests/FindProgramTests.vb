@@ -26,6 +26,15 @@ Public Class FindProgramTests
                       oCancelled.ShowDialog()
                       Assert.Equal("", oCancelled.ProcessName)
                       Assert.Equal("", oCancelled.Path)
+
+                      ' Cancelled from the Launching dialog, Find leaves the typed path alone.
+                      Dim oLaunching As New FrmAddLaunching
+                      oLaunching.Show()
+                      oLaunching.txtName.Text = "/tmp/zt_typed"
+                      AnswerNextDialog(DialogResult.Cancel)
+                      oLaunching.bFindProgram.PerformClick()
+                      Assert.Equal("/tmp/zt_typed", oLaunching.txtName.Text)
+                      oLaunching.Close()
                   Finally
                       EndChildren("zt_findme")
                   End Try

@@ -8,6 +8,10 @@ Public Class MainMenuTests
                   wndMain.mnuShowStatusBar.PerformClick()
                   Assert.Equal(Not bShown, wndMain.pStatusBar.Visible)
                   Assert.Equal(If(bShown, "0", "1"), oXML.Read("Settings", "ShowStatusBar", ""))
+                  ' Every section's panel is fitted to the bar, not only the one shown.
+                  For Each pSection As Panel In {wndMain.pInstanceLaunching, wndMain.pInstanceMemory, wndMain.pHistory}
+                      Assert.Equal(wndMain.pInstanceControlling.Height, pSection.Height)
+                  Next
                   wndMain.mnuShowStatusBar.PerformClick()
                   Assert.Equal(bShown, wndMain.pStatusBar.Visible)
                   Assert.Equal(If(bShown, "1", "0"), oXML.Read("Settings", "ShowStatusBar", ""))
