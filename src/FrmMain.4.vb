@@ -43,7 +43,9 @@ Partial Public Class FrmMain
         ' CHANGES LISTVIEW DEPENDING ON SELECTED MENU OPTION
         pSection.Visible = True
 
-        ' Lets modify the link
+        ' Lets modify the link. The focus moves into the shown section first: a link with an
+        ' empty area must not hold the focus when it loses it.
+        pSection.SelectNextControl(pSection, True, True, True, False)
         llName.LinkArea = iTurnOff
 
         MenuName.Checked = True
@@ -395,6 +397,8 @@ Partial Public Class FrmMain
             ' POSITION THE FORM
 
             If oXML.Read("Settings", "RememberWindowPosition", "1") = True Then
+                ' A manual start position keeps the saved position from being centred afterwards.
+                Me.StartPosition = FormStartPosition.Manual
                 windows_GetPosition(Me, 250)
             Else
                 Me.Top = 250

@@ -367,9 +367,8 @@ Partial Public Class FrmMain
             MsgResult = f_MsgBox.ShowDialog()
 
             If MsgResult = Windows.Forms.DialogResult.Yes Then
-                ' The executable name zaltazo.exe is fixed here and joined to the application folder
-                ' with a backslash, so renaming the executable breaks this.
-                Shell(My.Application.Info.DirectoryPath & "\zaltazo.exe /new_instance", AppWinStyle.NormalFocus)
+                ' The running program's own file is started again, whatever its name or folder.
+                Shell(Application.ExecutablePath & " /new_instance", AppWinStyle.NormalFocus)
             End If
         Catch ex As Exception
 

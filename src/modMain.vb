@@ -150,9 +150,9 @@ Module modMain
                 'Launch in minimized state
                 wndMain.WindowState = FormWindowState.Minimized
             ElseIf CBool(oXML.Read("Launching", "SystemTray", "0")) = True Then
-                'Launch in system tray
+                'Launch in system tray; Application.Run shows the form, so it is hidden once shown
                 wndMain.WindowState = FormWindowState.Minimized
-                wndMain.Hide()
+                AddHandler wndMain.Shown, Sub() wndMain.Hide()
                 wndMain.wndShowSystemTrayWarning()
             End If
 

@@ -108,11 +108,16 @@ Module modWindows
     End Sub
 
     Public Sub windows_OpenWebsite(ByRef strURLAddress As String)
-        Process.Start(strURLAddress)
+        Try
+            Process.Start(strURLAddress)
+        Catch ex As System.ComponentModel.Win32Exception
+            ' Where the address itself can't be started, as under Mono, xdg-open hands it on.
+            Process.Start("xdg-open", """" & strURLAddress & """")
+        End Try
     End Sub
 
     Public Sub windows_OpenEmail(ByRef strEmailAddress As String, ByRef strEmailSubject As String)
-        Process.Start("mailto:" & strEmailAddress & "?SUBJECT=" & strEmailSubject)
+        windows_OpenWebsite("mailto:" & strEmailAddress & "?SUBJECT=" & strEmailSubject)
     End Sub
 
 End Module
