@@ -130,8 +130,9 @@ Partial Public Class FrmMain
         ' SHOWS THE WINDOW
         If wndCheckProtection(False) = DialogResult.No Then Exit Sub
 
-        ' IF IT IS MINIMIZED, RESTORE IT
-        If Me.WindowState = FormWindowState.Minimized Then
+        ' IF IT IS MINIMIZED, RESTORE IT. A window hidden to the tray is shown again as well: under
+        ' Mono a hidden window no longer reports Minimized.
+        If Me.WindowState = FormWindowState.Minimized Or Me.Visible = False Then
 
             If bWasMaximized Then
                 Me.Show()

@@ -163,4 +163,29 @@ Public Class MainMenuTests
               End Sub)
     End Sub
 
+    ''' <summary>
+    ''' With tray support the close box hides the window and the tray's Open brings it back;
+    ''' without it, the close box ends the program.
+    ''' </summary>
+    <Fact>
+    Public Sub TheCloseBoxHidesToTheTrayOrEndsTheProgram()
+        RunUi(Sub()
+                  StartMain()
+                  oXML.Write("Settings", "UseSystemTraySupport", "1")
+                  wndMain.Close()
+                  Assert.False(wndMain.IsDisposed Or wndMain.Visible)
+                  wndMain.mnuOpenWnd.PerformClick()
+                  Assert.True(wndMain.Visible)
+                  Assert.Equal(FormWindowState.Normal, wndMain.WindowState)
+
+                  oXML.Write("Settings", "UseSystemTraySupport", "0")
+                  Try
+                      wndMain.Close()
+                      Assert.True(wndMain.IsDisposed)
+                  Finally
+                      oXML.Write("Settings", "UseSystemTraySupport", "1")
+                  End Try
+              End Sub)
+    End Sub
+
 End Class

@@ -77,6 +77,9 @@ Public Module TestApp
         wndMain.bIsProtected = False
     End Sub
 
+    ''' <summary>The text of the last message box that AnswerNextDialog answered.</summary>
+    Public strAnswered As String = ""
+
     ''' <summary>Answers the next dialog that opens, from inside its modal loop.</summary>
     Public Sub AnswerNextDialog(ByVal eResult As DialogResult)
         Dim oTimer As New Windows.Forms.Timer
@@ -85,6 +88,9 @@ Public Module TestApp
                                     For Each oForm As Form In Application.OpenForms
                                         If oForm.Modal Then
                                             oTimer.Stop()
+                                            ' Mono's MessageBox keeps its text in this field.
+                                            Dim oText = oForm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                            If oText IsNot Nothing Then strAnswered = oText.GetValue(oForm)
                                             oForm.DialogResult = eResult
                                             Exit For
                                         End If
