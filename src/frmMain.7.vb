@@ -368,7 +368,7 @@ Partial Public Class FrmMain
 
             If MsgResult = Windows.Forms.DialogResult.Yes Then
                 ' The running program's own file is started again, whatever its name or folder.
-                Shell(Application.ExecutablePath & " /new_instance", AppWinStyle.NormalFocus)
+                Shell("""" & Application.ExecutablePath & """ /new_instance", AppWinStyle.NormalFocus)
             End If
         Catch ex As Exception
 
