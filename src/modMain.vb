@@ -150,9 +150,12 @@ Module modMain
                 'Launch in minimized state
                 wndMain.WindowState = FormWindowState.Minimized
             ElseIf CBool(oXML.Read("Launching", "SystemTray", "0")) = True Then
-                'Launch in system tray; Application.Run shows the form, so it is hidden once shown
-                wndMain.WindowState = FormWindowState.Minimized
-                AddHandler wndMain.Shown, Sub() wndMain.Hide()
+                'Launch in system tray; Application.Run shows the form, so it is hidden once shown,
+                'and only then minimized
+                AddHandler wndMain.Shown, Sub()
+                                              wndMain.Hide()
+                                              wndMain.WindowState = FormWindowState.Minimized
+                                          End Sub
                 wndMain.wndShowSystemTrayWarning()
             End If
 
