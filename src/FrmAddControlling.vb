@@ -38,7 +38,7 @@ Public Class FrmAddControlling
                     Case ""
                         sThingy = modFiles.File_OnlyFilename(txtName.Text.Trim).ToLower
                     Case Else
-                        sThingy = modFiles.File_OnlyFilename(txtName.Text.Trim).ToLower & "." & modFiles.File_Extension(txtName.Text).ToLower()
+                        sThingy = modFiles.File_OnlyFilename(txtName.Text.Trim).ToLower & "." & modFiles.File_Extension(txtName.Text).Trim.ToLower()
                 End Select
 
                 newItem.ProcessName = sThingy
@@ -112,8 +112,9 @@ Public Class FrmAddControlling
             Exit Sub
         End If
 
-        ' Only adds are checked, because an edited row would match its own name.
-        If modControls.ListView_FindItem(wndMain.lstvControlling, modFiles.File_OnlyFilename(txtName.Text.Trim), 0, False, False, False) = True And intSelectedIndex = -1 Then
+        ' An edit is checked only when it changes the name, because an edited row would match its
+        ' own name.
+        If modControls.ListView_FindItem(wndMain.lstvControlling, modFiles.File_OnlyFilename(txtName.Text.Trim), 0, False, False, False) = True And (intSelectedIndex = -1 OrElse modFiles.File_OnlyFilename(txtName.Text.Trim) <> wndMain.lstvControlling.Items(intSelectedIndex).Text) Then
             'status is found
             sMsg = "The process you have entered is already available in the list." & vbNewLine & vbNewLine
             sMsg &= "This function will not continue." & vbNewLine
@@ -188,7 +189,9 @@ Public Class FrmAddControlling
         oForm.ShowDialog()
         ' An empty result leaves the typed name unchanged.
         If oForm.ProcessName <> "" Then txtName.Text = oForm.ProcessName
+        oForm.Dispose()
         oForm = Nothing
+
     End Sub
 
     ''' <summary>

@@ -54,8 +54,8 @@ Public Class FrmAddLaunching
             txtName.Focus()
             Exit Sub
         End If
-        ' Only checked in add mode, so an edit may keep its own path.
-        If ListView_FindItem(wndMain.lstvLaunching, txtName.Text, 2, False, False, False) = True And intSelectedIndex = -1 Then
+        ' An edit is checked only when it changes the path, so an edit may keep its own path.
+        If ListView_FindItem(wndMain.lstvLaunching, txtName.Text, 2, False, False, False) = True And (intSelectedIndex = -1 OrElse txtName.Text <> wndMain.lstvLaunching.Items(intSelectedIndex).SubItems(2).Text) Then
             strText = "The process you have entered is already available in the list." & vbCrLf & vbCrLf
             strText &= "This function will not continue." & vbCrLf
             wndMain.wndMessage(strText, "Add Program Error")
@@ -129,7 +129,7 @@ Public Class FrmAddLaunching
     Private Sub bFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bFind.Click
         Dim oFind As New OpenFileDialog()
         Dim strFile As String = ""
-        Dim strPath As String = oXML.Read("Settings", "ApplicationPath", Environment.SpecialFolder.StartMenu.ToString)
+        Dim strPath As String = oXML.Read("Settings", "ApplicationPath", Environment.GetFolderPath(Environment.SpecialFolder.StartMenu))
         Dim oResult As DialogResult
 
         With oFind
@@ -157,7 +157,9 @@ Exit_Sub:
         oFind.ShowDialog()
         ' Cancel leaves the typed path unchanged.
         If oFind.ProcessName <> "" Then txtName.Text = oFind.Path
+        oFind.Dispose()
         oFind = Nothing
+
     End Sub
 
     Private Sub bBrowseArguments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bBrowseArguments.Click
@@ -166,7 +168,7 @@ Exit_Sub:
         Dim oResult As Integer
         Dim oFind As New OpenFileDialog()
         Try
-            strPath = oXML.Read("Settings", "ArgumentsPath", 5)
+            strPath = oXML.Read("Settings", "ArgumentsPath", Environment.GetFolderPath(Environment.SpecialFolder.Personal))
 
             With oFind
                 .Title = "Find File..."

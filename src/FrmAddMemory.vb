@@ -30,7 +30,7 @@ Public Class FrmAddMemory
                 Dim oProcess As New clsProcessesMemory
                 Dim strProcessName As String
                 If (File_Extension(txtName.Text) <> "") Then
-                    strProcessName = File_OnlyFilename(txtName.Text.Trim).ToLower & "." & File_Extension(txtName.Text).ToLower
+                    strProcessName = File_OnlyFilename(txtName.Text.Trim).ToLower & "." & File_Extension(txtName.Text).Trim.ToLower
                 Else
                     strProcessName = File_OnlyFilename(txtName.Text.Trim).ToLower
                 End If
@@ -103,8 +103,8 @@ Public Class FrmAddMemory
             Exit Sub
         End If
 
-        ' The duplicate check runs only when adding, so an edit may keep its own name.
-        If (ListView_FindItem(wndMain.lstvMemory, File_OnlyFilename(txtName.Text.Trim), 0, False, False, False) = True) AndAlso (intSelectedIndex = -1) Then
+        ' An edit is checked only when it changes the name, so an edit may keep its own name.
+        If (ListView_FindItem(wndMain.lstvMemory, File_OnlyFilename(txtName.Text.Trim), 0, False, False, False) = True) AndAlso (intSelectedIndex = -1 OrElse File_OnlyFilename(txtName.Text.Trim) <> wndMain.lstvMemory.Items(intSelectedIndex).Text) Then
             strMessage = "The process you have entered is already available in the list." & vbNewLine & vbNewLine
             strMessage = strMessage & "This function will not continue." & vbNewLine
             wndMain.wndMessage(strMessage, "Add Program Error")
@@ -191,7 +191,9 @@ Public Class FrmAddMemory
 
         ' An empty result leaves the typed name unchanged.
         If (strProcessName <> "") Then txtName.Text = strProcessName
+        oFindProcess.Dispose()
         oFindProcess = Nothing
+
 
     End Sub
 

@@ -125,8 +125,10 @@ Partial Public Class FrmMain
             End If
 
             ' A failure at any point, such as a bad Allowed value partway through the rows, aborts
-            ' whatever monitors were already started.
+            ' whatever monitors were already started, and the timers run again.
             INSTANCE_CONTROLLING_ENGINE_Stop(True, True)
+            tmrTimer.Enabled = True
+            tmrMenuText.Enabled = True
 
         End Try
 
@@ -510,8 +512,11 @@ Partial Public Class FrmMain
             End If
 
             INSTANCE_MEMORY_ENGINE_Stop(True, True)
+            tmrTimer.Enabled = True
+            tmrMenuText.Enabled = True
 
         End Try
+
 
     End Sub
 
@@ -675,10 +680,10 @@ Partial Public Class FrmMain
     ''' <remarks>If the strProcessName doesn't contain an extension, all loaded 
     ''' processes with that name are compared. If more than 1 process is found, return the 
     ''' largest memory usage.</remarks>
-    Public Function Process_MemoryUse(ByVal strProcessName As String) As Integer
+    Public Function Process_MemoryUse(ByVal strProcessName As String) As Long
 
         ' Declarations.
-        Dim MemoryUse As Integer = 0
+        Dim MemoryUse As Long = 0
 
         ' Only a failure to list the processes returns 0 for the whole search.
         Try
@@ -710,9 +715,7 @@ Partial Public Class FrmMain
 
                             ' Get memory.
                             If p.WorkingSet64 > MemoryUse Then
-                                ' CInt throws for a working set above Integer.MaxValue bytes (about 2
-                                ' GB), and that process is then left out.
-                                MemoryUse = CInt(p.WorkingSet64)
+                                MemoryUse = p.WorkingSet64
                             End If
 
                         End If
@@ -738,7 +741,7 @@ Partial Public Class FrmMain
                             ' module name, extension included, decides the match.
                             If strModuleName.ToLower = strProcessName.ToLower Then
                                 If p.WorkingSet64 > MemoryUse Then
-                                    MemoryUse = CInt(p.WorkingSet64)
+                                    MemoryUse = p.WorkingSet64
                                 End If
                             End If
 

@@ -157,7 +157,7 @@ Partial Public Class FrmMain
 
     Public Sub wndSaveLists()
 
-        ' An exception at any step ends the rest of the saving without any message.
+        ' An exception at any step ends the rest of the saving, and a message says so.
         Try
 
             Dim strFilenameControlling As String = My.Application.Info.DirectoryPath & "\controlling.zaltazo"
@@ -225,7 +225,7 @@ Partial Public Class FrmMain
 
 
         Catch ex As Exception
-
+            wndMessage("An error occured while trying to save the lists." & vbNewLine & vbNewLine & "Some of the lists have not been saved." & vbNewLine, "Save Lists Error")
         End Try
 
 
@@ -331,6 +331,7 @@ Partial Public Class FrmMain
                 Dim iRect As New Rectangle(0, 0, pTop.Width, (pTop.Height + (pTop.Height / 2)))
                 Dim iBrush As New Drawing2D.LinearGradientBrush(iRect, Color.DarkBlue, Color.LightBlue, Drawing2D.LinearGradientMode.Vertical)
                 e.Graphics.FillRectangle(iBrush, iRect)
+                iBrush.Dispose()
 
             End If
 
@@ -497,16 +498,19 @@ Partial Public Class FrmMain
         If mnuSectionInstanceControlling.Checked Then
             Dim oInstance As New FrmAddControlling
             oInstance.ShowDialog()
+            oInstance.Dispose()
             oInstance = Nothing
 
         ElseIf mnuSectionInstanceLaunching.Checked Then
             Dim oInstance As New FrmAddLaunching
             oInstance.ShowDialog()
+            oInstance.Dispose()
             oInstance = Nothing
 
         ElseIf mnuSectionInstanceMemory.Checked Then
             Dim oInstance As New FrmAddMemory
             oInstance.ShowDialog()
+            oInstance.Dispose()
             oInstance = Nothing
 
         End If

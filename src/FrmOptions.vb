@@ -9,7 +9,8 @@ Public Class FrmOptions
     ''' <summary>
     ''' Booleans are stored as CInt(Checked), which in VB gives "-1" for True and "0" for False,
     ''' while READ's defaults use "1". CBool treats any nonzero text as True, so both read back as
-    ''' checked. An exception stops the remaining writes but keeps the ones already made.
+    ''' checked. An exception stops the remaining writes but keeps the ones already made, and
+    ''' returns False.
     ''' </summary>
     Private Function SAVE() As Boolean
         Try
@@ -66,6 +67,7 @@ Public Class FrmOptions
             Else
                 wndMain.ttToolTip.Active = False
             End If
+            Return True
         Catch ex As Exception
             Return False
         End Try
@@ -197,8 +199,11 @@ Public Class FrmOptions
     End Sub
 
     Private Sub bFinish_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bFinish.Click
-        Call SAVE()
+        If SAVE() = False Then
+            wndMain.wndMessage("An error occured while trying to save the options." & vbCrLf & vbCrLf & "Some of the options have not been saved." & vbCrLf, "Save Options Error")
+        End If
         Call Settings()
+
         Close()
     End Sub
 

@@ -87,6 +87,8 @@ Public Class clsEncryption
             ' Output encrypted string and key
             If bInsertKey Then
                 strNewString = strCrypt & "    " & strActualKey
+            Else
+                strNewString = strCrypt
             End If
 
             strNewString = SwitchChars(strNewString) ' version 1
@@ -188,6 +190,8 @@ Public Class clsEncryption
                     strFile = RemoveBottomSpaces(strFile)
                     oEncryption.Data = strFile
                     strFile = oEncryption.Encrypt(bInsertKey)
+                    ' An empty result means the text could not be encrypted: the file is left as it is.
+                    If strFile = "" Then Return False
 
                     FileOpen(1, strFilename, OpenMode.Output)
                     PrintLine(1, strFile)
@@ -216,6 +220,8 @@ Public Class clsEncryption
                     strFile = RemoveBottomSpaces(strFile)
                     oEncryption.Data = strFile
                     strFile = oEncryption.Decrypt
+                    ' An empty result means the text could not be decrypted: the file is left as it is.
+                    If strFile = "" Then Return False
 
                     FileOpen(1, strFilename, OpenMode.Output)
                     PrintLine(1, strFile)
@@ -237,6 +243,7 @@ Public Class clsEncryption
 
             Return True
         Catch exp As Exception
+            FileClose(1)
             Return False
         End Try
     End Function
@@ -244,7 +251,7 @@ Public Class clsEncryption
     Public Function RemoveBottomSpaces(ByVal strText As String) As String
         Dim bGo As Boolean = True
 
-        Do While bGo
+        Do While bGo And Len(strText) > 0
             If Asc(Microsoft.VisualBasic.Right(strText, 1)) = 13 Or Asc(Microsoft.VisualBasic.Right(strText, 1)) = 10 Then
                 bGo = True
                 strText = Microsoft.VisualBasic.Left(strText, Len(strText) - 1)

@@ -61,32 +61,41 @@ Public Class clsProcessesAllowed
             Dim oProcessesFound As clsProcessesFound
 
             For Each myProcess As Process In workingProcess
+                ' A process that ends while the list is read, or whose module or start time can't be
+                ' read, is left out, and the scan goes on with the others.
+#If Not CONFIG = "Debug" Then
+                Try
+#End If
+                    If File_Extension(ProcessName).Trim = "" Then
+                        If myProcess.ProcessName.ToLower = ProcessName.ToLower Then
+                            Application.DoEvents()
 
-                If File_Extension(ProcessName).Trim = "" Then
-                    If myProcess.ProcessName.ToLower = ProcessName.ToLower Then
-                        Application.DoEvents()
-
-                        oProcessesFound = New clsProcessesFound
-                        oProcessesFound.ID = myProcess.Id.ToString
-                        oProcessesFound.Time = myProcess.StartTime.ToString
-                        arProcessesFound.Add(oProcessesFound)
-                    End If
-                Else
-                    If myProcess.ProcessName.ToLower = Microsoft.VisualBasic.Left(ProcessName.ToLower, myProcess.ProcessName.Length) Then
-                        Application.DoEvents()
-
-                        oProcessModule = myProcess.MainModule
-                        strFilename = oProcessModule.FileName
-                        strPath = oProcessModule.ModuleName
-
-                        If strPath.ToLower = ProcessName.ToLower Then
                             oProcessesFound = New clsProcessesFound
                             oProcessesFound.ID = myProcess.Id.ToString
-                            oProcessesFound.Time = myProcess.StartTime.ToString
+                            oProcessesFound.Time = myProcess.StartTime.ToString("o")
                             arProcessesFound.Add(oProcessesFound)
                         End If
+                    Else
+                        If myProcess.ProcessName.ToLower = Microsoft.VisualBasic.Left(ProcessName.ToLower, myProcess.ProcessName.Length) Then
+                            Application.DoEvents()
+
+                            oProcessModule = myProcess.MainModule
+                            strFilename = oProcessModule.FileName
+                            strPath = oProcessModule.ModuleName
+
+                            If strPath.ToLower = ProcessName.ToLower Then
+                                oProcessesFound = New clsProcessesFound
+                                oProcessesFound.ID = myProcess.Id.ToString
+                                oProcessesFound.Time = myProcess.StartTime.ToString("o")
+                                arProcessesFound.Add(oProcessesFound)
+                            End If
+                        End If
                     End If
-                End If
+#If Not CONFIG = "Debug" Then
+                Catch exProcess As Exception
+                End Try
+#End If
+                myProcess.Dispose()
             Next
 
             If arProcessesFound.Count > Allowed Then
@@ -122,9 +131,9 @@ Public Class clsProcessesAllowed
                                 myProcess.WaitForExit()
 
                                 strLastBlocked = Now.ToString
-                                Closed()
+                                wndMain.BeginInvoke(New MethodInvoker(AddressOf Closed))
 
-                                wndMain.history_Add(ProcessName & " was successfully blocked from loading a new instance.")
+                                wndMain.BeginInvoke(New Action(Of String)(AddressOf wndMain.history_Add), ProcessName & " was successfully blocked from loading a new instance.")
                             End If
                         End If
                     Else
@@ -143,14 +152,15 @@ Public Class clsProcessesAllowed
                                         myProcess.WaitForExit()
 
                                         strLastBlocked = Now.ToString
-                                        Closed()
+                                        wndMain.BeginInvoke(New MethodInvoker(AddressOf Closed))
 
-                                        wndMain.history_Add(ProcessName & " was successfully blocked from loading a new instance.")
+                                        wndMain.BeginInvoke(New Action(Of String)(AddressOf wndMain.history_Add), ProcessName & " was successfully blocked from loading a new instance.")
                                     End If
                                 End If
                             End If
                         End If
                     End If
+                    myProcess.Dispose()
                 Next
 
                 If CBool(oXML.Read("Settings", "ActivateNewerInstance", "0")) Then

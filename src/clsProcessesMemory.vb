@@ -58,46 +58,55 @@ Public Class clsProcessesMemory
             Dim strFilename As String
 
             For Each myProcess As Process In workingProcess
-
-                If File_Extension(ProcessName).Trim = "" Then
-                    If myProcess.ProcessName.ToLower = ProcessName.ToLower Then
-                        Application.DoEvents()
-
-                        If ((myProcess.WorkingSet64 / 1024) > (MaxMemoryUsage * 1024)) Then
-                            myProcess.CloseMainWindow()
-                            myProcess.Kill()
-                            myProcess.WaitForExit()
-
-                            strLastBlocked = Now.ToString
-                            Closed()
-
-                            wndMain.history_Add(ProcessName & " was successfully closed after it exceeded it's assigned memory usage.")
-                        End If
-                    End If
-                Else
-                    If myProcess.ProcessName.ToLower = Microsoft.VisualBasic.Left(ProcessName.ToLower, myProcess.ProcessName.Length) Then
-                        Application.DoEvents()
-
-                        oProcessModule = myProcess.MainModule
-                        strFilename = oProcessModule.FileName
-                        strPath = oProcessModule.ModuleName
-
-                        If strPath.ToLower = ProcessName.ToLower Then
+                ' A process that ends while the list is read, or whose module can't be read, is left
+                ' out, and the scan goes on with the others.
+#If Not CONFIG = "Debug" Then
+                Try
+#End If
+                    If File_Extension(ProcessName).Trim = "" Then
+                        If myProcess.ProcessName.ToLower = ProcessName.ToLower Then
                             Application.DoEvents()
 
-                            If (myProcess.WorkingSet64 / 1024) > (MaxMemoryUsage * 1024) Then
+                            If ((myProcess.WorkingSet64 / 1024) > (MaxMemoryUsage * 1024)) Then
                                 myProcess.CloseMainWindow()
                                 myProcess.Kill()
                                 myProcess.WaitForExit()
 
                                 strLastBlocked = Now.ToString
-                                Closed()
+                                wndMain.BeginInvoke(New MethodInvoker(AddressOf Closed))
 
-                                wndMain.history_Add(ProcessName & " was successfully closed after it exceeded it's assigned memory usage.")
+                                wndMain.BeginInvoke(New Action(Of String)(AddressOf wndMain.history_Add), ProcessName & " was successfully closed after it exceeded it's assigned memory usage.")
+                            End If
+                        End If
+                    Else
+                        If myProcess.ProcessName.ToLower = Microsoft.VisualBasic.Left(ProcessName.ToLower, myProcess.ProcessName.Length) Then
+                            Application.DoEvents()
+
+                            oProcessModule = myProcess.MainModule
+                            strFilename = oProcessModule.FileName
+                            strPath = oProcessModule.ModuleName
+
+                            If strPath.ToLower = ProcessName.ToLower Then
+                                Application.DoEvents()
+
+                                If (myProcess.WorkingSet64 / 1024) > (MaxMemoryUsage * 1024) Then
+                                    myProcess.CloseMainWindow()
+                                    myProcess.Kill()
+                                    myProcess.WaitForExit()
+
+                                    strLastBlocked = Now.ToString
+                                    wndMain.BeginInvoke(New MethodInvoker(AddressOf Closed))
+
+                                    wndMain.BeginInvoke(New Action(Of String)(AddressOf wndMain.history_Add), ProcessName & " was successfully closed after it exceeded it's assigned memory usage.")
+                                End If
                             End If
                         End If
                     End If
-                End If
+#If Not CONFIG = "Debug" Then
+                Catch exProcess As Exception
+                End Try
+#End If
+                myProcess.Dispose()
             Next
 #If Not CONFIG = "Debug" Then
             Catch exp As Exception

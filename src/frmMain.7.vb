@@ -352,7 +352,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub mnuNewInstance_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuNewInstance.Click
-        ' Any failure while asking or spawning is swallowed without a message.
+        ' Any failure while asking or spawning shows a message.
         Try
             If wndCheckProtection(False) = Windows.Forms.DialogResult.No Then Exit Sub
 
@@ -371,7 +371,7 @@ Partial Public Class FrmMain
                 Shell("""" & Application.ExecutablePath & """ /new_instance", AppWinStyle.NormalFocus)
             End If
         Catch ex As Exception
-
+            wndMessage("An error occured while trying to create a new instance." & vbNewLine & vbNewLine & "This function will not continue." & vbNewLine, "Spawn New Instance Error")
         End Try
     End Sub
 #End Region

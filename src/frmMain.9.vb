@@ -210,6 +210,7 @@ Partial Public Class FrmMain
                 objBrush = New Drawing.Drawing2D.LinearGradientBrush(rect, Color.DarkBlue, Color.LightBlue, _
                                                                      Drawing.Drawing2D.LinearGradientMode.Vertical)
                 e.Graphics.FillRectangle(objBrush, rect)
+                objBrush.Dispose()
             End If
         Catch ex As System.Exception
         End Try
@@ -501,6 +502,7 @@ Partial Public Class FrmMain
         If wndCheckProtection(False) = MsgBoxResult.No Then Exit Sub
         Dim frmAddControlling As New FrmAddControlling
         frmAddControlling.ShowDialog()
+        frmAddControlling.Dispose()
         frmAddControlling = Nothing
     End Sub
     Private Sub mnuIL_Add_Click(ByVal sender As Object, _
@@ -508,6 +510,7 @@ Partial Public Class FrmMain
         If wndCheckProtection(False) = MsgBoxResult.No Then Exit Sub
         Dim frmAddLaunching As New FrmAddLaunching
         frmAddLaunching.ShowDialog()
+        frmAddLaunching.Dispose()
         frmAddLaunching = Nothing
     End Sub
     Private Sub mnuIM_Add_Click(ByVal sender As Object, _
@@ -515,6 +518,7 @@ Partial Public Class FrmMain
         If wndCheckProtection(False) = MsgBoxResult.No Then Exit Sub
         Dim frmAddMemory As New FrmAddMemory
         frmAddMemory.ShowDialog()
+        frmAddMemory.Dispose()
         frmAddMemory = Nothing
     End Sub
 #End Region

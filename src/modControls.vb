@@ -52,7 +52,7 @@ Module modControls
         Dim lvLastItem As ListViewItem
         Dim intVeryLast As Integer
         Dim intX As Integer
-        Dim strColumnData() As String = New String(ListViewName.Columns.Count) {}
+        Dim strColumnData() As String = New String(ListViewName.Columns.Count - 1) {}
 
         ' Grab last item (and done one!)
         intLast = ListViewName.Items.Count - 1
@@ -147,8 +147,8 @@ Module modControls
             If eType = SearchTypes.LargerThan Then
 
                 ' For the four ordered comparisons, both the item text and strString go through
-                ' CInt. The searched column must hold text CInt can convert, or an
-                ' InvalidCastException is raised.
+                ' CInt, and a non-numeric strString matches nothing. The searched column must hold
+                ' text CInt can convert, or an InvalidCastException is raised.
                 If IsNumeric(strString) Then
                     If CInt(strItemData) > CInt(strString) Then
                         ReDim Preserve intReturnValue(UBound(intReturnValue) + 1)
@@ -161,8 +161,8 @@ Module modControls
             ' Check if it is smaller then
             If eType = SearchTypes.SmallerThan Then
 
-                If CInt(strItemData) < CInt(strString) Then
-                    If IsNumeric(strString) Then
+                If IsNumeric(strString) Then
+                    If CInt(strItemData) < CInt(strString) Then
                         ReDim Preserve intReturnValue(UBound(intReturnValue) + 1)
                         intReturnValue(UBound(intReturnValue)) = N
                     End If
@@ -173,8 +173,8 @@ Module modControls
             ' Check if it larger or equals
             If eType = SearchTypes.LargerOrEquals Then
 
-                If CInt(strItemData) >= CInt(strString) Then
-                    If IsNumeric(strString) Then
+                If IsNumeric(strString) Then
+                    If CInt(strItemData) >= CInt(strString) Then
                         ReDim Preserve intReturnValue(UBound(intReturnValue) + 1)
                         intReturnValue(UBound(intReturnValue)) = N
                     End If
@@ -185,8 +185,8 @@ Module modControls
             ' Check if it smaller or equals
             If eType = SearchTypes.SmallerOrEquals Then
 
-                If CInt(strItemData) <= CInt(strString) Then
-                    If IsNumeric(strString) Then
+                If IsNumeric(strString) Then
+                    If CInt(strItemData) <= CInt(strString) Then
                         ReDim Preserve intReturnValue(UBound(intReturnValue) + 1)
                         intReturnValue(UBound(intReturnValue)) = N
                     End If
@@ -799,7 +799,7 @@ Module modControls
                 lvLastOne = ListViewName.Items.Add(arrTempHolder(0))
 
                 ' Add sub-items (if any)
-                For N = 1 To intColsAmount
+                For N = 1 To intColsAmount - 1
                     lvLastOne.SubItems.Add(arrTempHolder(N))
                 Next
 
@@ -975,8 +975,8 @@ Module modControls
             ' in.
             ListName.SelectedIndex = N
 
-            ' Check if there are more then 1 entries :)
-            If List_HowManyEntries(ListName, ListName.Text) > 1 Then
+            ' Check if another entry after this one holds the same text
+            If List_HowManyEntries(ListName, ListName.Text) > 0 Then
                 ListName.Items.RemoveAt(N)
                 intRemoved = intRemoved + 1
                 N = N - 1

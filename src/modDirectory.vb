@@ -80,7 +80,7 @@ Module modDirectory
     Public Sub Directory_Open(ByRef strDirectory As String, ByRef Mode As AppWinStyle)
         ' A missing folder is silently ignored.
         If Directory_Exists(strDirectory) Then
-            Shell("Explorer " & strDirectory, Mode)
+            Shell("Explorer """ & strDirectory & """", Mode)
         End If
     End Sub
 

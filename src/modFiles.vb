@@ -400,11 +400,10 @@ Module modFiles
             'Open file
             FileOpen(1, strFilename, OpenMode.Input)
 
-            ' Input reads comma-separated fields, not whole lines, so "a,b" is compared as "a" and
-            ' then "b". The comparison ignores case.
+            ' Each whole line is compared, commas included. The comparison ignores case.
             Do While Not EOF(1)
                 'Input line
-                Input(1, strLine)
+                strLine = LineInput(1)
                 Application.DoEvents()
 
                 'Check the text
@@ -439,14 +438,16 @@ Module modFiles
             FileOpen(1, strFilename, OpenMode.Input)
 
             ' Line numbers start at 1, and 0 or less returns "". Asking past the last line throws,
-            ' since LineInput raises at end of file.
-            For iCount = 1 To intLine
-                'Move through each one
-                strLine = LineInput(1)
-            Next
-
-            'Close file
-            FileClose(1)
+            ' since LineInput raises at end of file; the file is closed all the same.
+            Try
+                For iCount = 1 To intLine
+                    'Move through each one
+                    strLine = LineInput(1)
+                Next
+            Finally
+                'Close file
+                FileClose(1)
+            End Try
 
             'Return line
             Filename_getLine = strLine

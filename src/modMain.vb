@@ -304,7 +304,7 @@ Module modMain
         strMemoryFilename = My.Application.Info.DirectoryPath & "\memory.zaltazo"
 
         ' One Try covers every list, so a failure in one skips the remaining lists and the
-        ' grouping step.
+        ' grouping step, and a message says so.
         Try
             If strInstanceControllingFilename <> "" Then
                 If IO.File.Exists(strInstanceControllingFilename) Then
@@ -371,7 +371,9 @@ Module modMain
             'Set up groups
             wndMain.wndSortIntoGroups()
         Catch ex As Exception
+            wndMain.wndMessage("An error occured while trying to open the lists." & vbNewLine & vbNewLine & "Some of the lists have not been opened." & vbNewLine, "Open Lists Error")
         End Try
+
     End Sub
 
 End Module

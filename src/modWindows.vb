@@ -21,7 +21,7 @@ Module modWindows
          ByVal szOtherStuff As String, ByVal hIcon As Integer) As Integer
 
     Declare Sub LockWorkStation Lib "user32.dll" ()
-    Private Declare Function waveOutGetNumDevs Lib "winmm.dll" () As Long
+    Private Declare Function waveOutGetNumDevs Lib "winmm.dll" () As Integer
     Declare Function GetForegroundWindow Lib "user32" () As Integer
     Private Declare Function GetWindowText Lib "user32" Alias "GetWindowTextA" (ByVal hwnd As Integer, ByVal lpString As StringBuilder, ByVal cch As Integer) As Integer
     Private Declare Function InternetGetConnectedState Lib "wininet" (ByRef lpdwFlags As Integer, ByVal dwReserved As Integer) As Boolean

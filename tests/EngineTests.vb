@@ -29,7 +29,7 @@ Public Class EngineTests
                       Assert.True(WaitFor(Function() oNewer.HasExited))
                       Assert.False(oOldest.HasExited)
                       Assert.True(WaitFor(Function() wndMain.lstvControlling.Items(0).SubItems(4).Text <> "Never"))
-                      Assert.Contains("zt_ctl was successfully blocked from loading a new instance.", History())
+                      Assert.True(WaitFor(Function() History().Contains("zt_ctl was successfully blocked from loading a new instance.")))
 
                       wndMain.tmrTimer_Tick(Nothing, EventArgs.Empty)
                       wndMain.mnuStop.PerformClick()
@@ -85,8 +85,12 @@ Public Class EngineTests
 
                       ' Closed again, it is started again, with its arguments.
                       Running("zt_launch_on")(0).Kill()
-                      Assert.True(WaitFor(Function() Running("zt_launch_on").Length = 1 AndAlso Not Running("zt_launch_on")(0).HasExited))
-                      Assert.Contains("61", File.ReadAllText("/proc/" & Running("zt_launch_on")(0).Id & "/cmdline"))
+                      Dim oAgain() As Process = {}
+                      Assert.True(WaitFor(Function()
+                                              oAgain = Running("zt_launch_on")
+                                              Return oAgain.Length = 1 AndAlso Not oAgain(0).HasExited
+                                          End Function))
+                      Assert.Contains("61", File.ReadAllText("/proc/" & oAgain(0).Id & "/cmdline"))
                       Assert.Empty(Running("zt_launch_off"))
                   Finally
                       wndMain.INSTANCE_LAUNCHING_ENGINE_Stop(False, False)
@@ -113,7 +117,7 @@ Public Class EngineTests
                       Dim oLarge As Process = StartChild(strPath, "-e ""my $x = 'a' x (80 * 1024 * 1024); sleep 60""")
                       Assert.True(WaitFor(Function() oLarge.HasExited))
                       Assert.False(oSmall.HasExited)
-                      Assert.Contains("zt_memhog was successfully closed after it exceeded it's assigned memory usage.", History())
+                      Assert.True(WaitFor(Function() History().Contains("zt_memhog was successfully closed after it exceeded it's assigned memory usage.")))
                   Finally
                       wndMain.INSTANCE_MEMORY_ENGINE_Stop(False, False)
                       EndChildren("zt_memhog")
@@ -121,7 +125,24 @@ Public Class EngineTests
               End Sub)
     End Sub
 
+    ''' <summary>A copy using more than 2 GB is measured as such, so the start-up prompt sees it.</summary>
+    <Fact>
+    Public Sub MemoryUseCountsAWorkingSetPast2GB()
+        RunUi(Sub()
+                  StartMain()
+                  Dim strPath As String = Path.Combine(Path.GetTempPath(), "zt_bighog")
+                  If Not File.Exists(strPath) Then File.Copy("/usr/bin/perl", strPath)
+                  Try
+                      StartChild(strPath, "-e ""my $x = 'a' x (2200 * 1024 * 1024); print qq(ready\n); sleep 60""")
+                      Assert.True(WaitFor(Function() wndMain.Process_MemoryUse("zt_bighog") > Integer.MaxValue, 30))
+                  Finally
+                      EndChildren("zt_bighog")
+                  End Try
+              End Sub)
+    End Sub
+
     ''' <summary>While an engine runs with Lock checked, the list can't be edited.</summary>
+
     <Fact>
     Public Sub LockDisablesEditingWhileTheEngineRuns()
         RunUi(Sub()

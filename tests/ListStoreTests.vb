@@ -42,7 +42,26 @@ Public Class ListStoreTests
     End Sub
 
     <Fact>
+    Public Sub AListThatCantBeSavedIsReported()
+        RunUi(Sub()
+                  StartMain()
+                  Dim strBlocked As String = Path.Combine(Folder, "controlling.zaltazo")
+                  Directory.CreateDirectory(strBlocked)
+                  Try
+                      wndMain.INSTANCE_CONTROLLING_Add("zt_eight", "", "1", "Enabled")
+                      strAnswered = ""
+                      AnswerNextDialog(DialogResult.OK)
+                      wndMain.wndSaveLists()
+                      Assert.Equal("Save Lists Error", strAnswered)
+                  Finally
+                      Directory.Delete(strBlocked)
+                  End Try
+              End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AnEmptyListDeletesItsFile()
+
         RunUi(Sub()
                   StartMain()
                   wndMain.INSTANCE_MEMORY_Add("zt_seven", "", "10", "Enabled")

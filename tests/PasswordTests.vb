@@ -35,8 +35,38 @@ Public Class PasswordTests
               End Sub)
     End Sub
 
+    ''' <summary>
+    ''' A file is encrypted and decrypted in place, also without the key; a file that can't be
+    ''' decrypted is left as it is.
+    ''' </summary>
+    <Fact>
+    Public Sub AnEncryptedFileComesBackAndAFileThatCantBeDecryptedIsKept()
+        Dim oEncryption As New clsEncryption
+        Dim strFile As String = Path.Combine(Path.GetTempPath(), "zt_crypt.txt")
+        Try
+            File.WriteAllText(strFile, "Some Text, 123" & vbCrLf)
+            Assert.True(oEncryption.File(strFile, clsEncryption.oFileStatus.EncryptFile))
+            Assert.DoesNotContain("Some Text", File.ReadAllText(strFile))
+            Assert.True(oEncryption.File(strFile, clsEncryption.oFileStatus.DecryptFile))
+            Assert.Equal("Some Text, 123", File.ReadAllText(strFile).TrimEnd())
+
+            Assert.True(oEncryption.File(strFile, clsEncryption.oFileStatus.EncryptFile, False))
+            Assert.NotEqual("", File.ReadAllText(strFile).Trim())
+            Assert.DoesNotContain("Some Text", File.ReadAllText(strFile))
+
+            File.WriteAllText(strFile, "plain")
+            Assert.False(oEncryption.File(strFile, clsEncryption.oFileStatus.DecryptFile))
+            Assert.Equal("plain", File.ReadAllText(strFile))
+
+            Assert.Equal("", oEncryption.RemoveBottomSpaces(vbCrLf & vbLf))
+        Finally
+            File.Delete(strFile)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub EnterPasswordAcceptsOnlyTheRestoredPassword()
+
         RunUi(Sub()
                   StartMain()
                   CreatePassword("letmein", "", True)

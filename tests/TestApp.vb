@@ -21,6 +21,8 @@ Public Module TestApp
         If oInvoker Is Nothing Then
             Dim oReady As New ManualResetEvent(False)
             Dim oThread As New Thread(Sub()
+                                          ' As under a debugger: a control used from another thread throws.
+                                          Control.CheckForIllegalCrossThreadCalls = True
                                           oInvoker = New Control()
                                           oInvoker.CreateControl()
                                           oReady.Set()
@@ -77,7 +79,11 @@ Public Module TestApp
         wndMain.bIsProtected = False
     End Sub
 
-    ''' <summary>The text of the last message box that AnswerNextDialog answered.</summary>
+    ''' <summary>
+    ''' The text of the last message box that AnswerNextDialog answered, or the title of any other
+    ''' dialog.
+    ''' </summary>
+
     Public strAnswered As String = ""
 
     ''' <summary>Answers the next dialog that opens, from inside its modal loop.</summary>
@@ -90,7 +96,7 @@ Public Module TestApp
                                             oTimer.Stop()
                                             ' Mono's MessageBox keeps its text in this field.
                                             Dim oText = oForm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                            If oText IsNot Nothing Then strAnswered = oText.GetValue(oForm)
+                                            strAnswered = If(oText IsNot Nothing, oText.GetValue(oForm), oForm.Text)
                                             oForm.DialogResult = eResult
                                             Exit For
                                         End If
