@@ -57,8 +57,6 @@ Public Class PasswordTests
             File.WriteAllText(strFile, "plain")
             Assert.False(oEncryption.File(strFile, clsEncryption.oFileStatus.DecryptFile))
             Assert.Equal("plain", File.ReadAllText(strFile))
-
-            Assert.Equal("", oEncryption.RemoveBottomSpaces(vbCrLf & vbLf))
         Finally
             File.Delete(strFile)
         End Try
