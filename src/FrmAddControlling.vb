@@ -191,7 +191,6 @@ Public Class FrmAddControlling
         If oForm.ProcessName <> "" Then txtName.Text = oForm.ProcessName
         oForm.Dispose()
         oForm = Nothing
-
     End Sub
 
     ''' <summary>

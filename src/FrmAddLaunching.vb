@@ -159,7 +159,6 @@ Exit_Sub:
         If oFind.ProcessName <> "" Then txtName.Text = oFind.Path
         oFind.Dispose()
         oFind = Nothing
-
     End Sub
 
     Private Sub bBrowseArguments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bBrowseArguments.Click

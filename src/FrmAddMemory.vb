@@ -194,7 +194,6 @@ Public Class FrmAddMemory
         oFindProcess.Dispose()
         oFindProcess = Nothing
 
-
     End Sub
 
     ''' <summary>

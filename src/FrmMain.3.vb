@@ -517,7 +517,6 @@ Partial Public Class FrmMain
 
         End Try
 
-
     End Sub
 
     ''' <summary>

@@ -203,7 +203,6 @@ Public Class FrmOptions
             wndMain.wndMessage("An error occured while trying to save the options." & vbCrLf & vbCrLf & "Some of the options have not been saved." & vbCrLf, "Save Options Error")
         End If
         Call Settings()
-
         Close()
     End Sub
 

@@ -373,7 +373,6 @@ Module modMain
         Catch ex As Exception
             wndMain.wndMessage("An error occured while trying to open the lists." & vbNewLine & vbNewLine & "Some of the lists have not been opened." & vbNewLine, "Open Lists Error")
         End Try
-
     End Sub
 
 End Module

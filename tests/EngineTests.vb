@@ -104,8 +104,7 @@ Public Class EngineTests
     Public Sub MemoryClosesACopyPastItsLimit()
         RunUi(Sub()
                   StartMain()
-                  Dim strPath As String = Path.Combine(Path.GetTempPath(), "zt_memhog")
-                  If Not File.Exists(strPath) Then File.Copy("/usr/bin/perl", strPath)
+                  Dim strPath As String = ChildProgram("zt_memhog", "/usr/bin/perl")
                   Try
                       wndMain.mnuSectionInstanceMemory.PerformClick()
                       wndMain.INSTANCE_MEMORY_Add("zt_memhog", "", "40", "Enabled")
@@ -130,10 +129,9 @@ Public Class EngineTests
     Public Sub MemoryUseCountsAWorkingSetPast2GB()
         RunUi(Sub()
                   StartMain()
-                  Dim strPath As String = Path.Combine(Path.GetTempPath(), "zt_bighog")
-                  If Not File.Exists(strPath) Then File.Copy("/usr/bin/perl", strPath)
+                  Dim strPath As String = ChildProgram("zt_bighog", "/usr/bin/perl")
                   Try
-                      StartChild(strPath, "-e ""my $x = 'a' x (2200 * 1024 * 1024); print qq(ready\n); sleep 60""")
+                      StartChild(strPath, "-e ""my $x = 'a' x (2200 * 1024 * 1024); sleep 60""")
                       Assert.True(WaitFor(Function() wndMain.Process_MemoryUse("zt_bighog") > Integer.MaxValue, 30))
                   Finally
                       EndChildren("zt_bighog")
@@ -142,7 +140,6 @@ Public Class EngineTests
     End Sub
 
     ''' <summary>While an engine runs with Lock checked, the list can't be edited.</summary>
-
     <Fact>
     Public Sub LockDisablesEditingWhileTheEngineRuns()
         RunUi(Sub()

@@ -61,7 +61,6 @@ Public Class ListStoreTests
 
     <Fact>
     Public Sub AnEmptyListDeletesItsFile()
-
         RunUi(Sub()
                   StartMain()
                   wndMain.INSTANCE_MEMORY_Add("zt_seven", "", "10", "Enabled")

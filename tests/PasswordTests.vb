@@ -64,7 +64,6 @@ Public Class PasswordTests
 
     <Fact>
     Public Sub EnterPasswordAcceptsOnlyTheRestoredPassword()
-
         RunUi(Sub()
                   StartMain()
                   CreatePassword("letmein", "", True)

@@ -83,7 +83,6 @@ Public Module TestApp
     ''' The text of the last message box that AnswerNextDialog answered, or the title of any other
     ''' dialog.
     ''' </summary>
-
     Public strAnswered As String = ""
 
     ''' <summary>Answers the next dialog that opens, from inside its modal loop.</summary>
@@ -117,11 +116,12 @@ Public Module TestApp
     End Function
 
     ''' <summary>
-    ''' Copies /bin/sleep under a name of the test's own, so that no other process shares it.
+    ''' Copies /bin/sleep, or the program given, under a name of the test's own, so that no other
+    ''' process shares it.
     ''' </summary>
-    Public Function ChildProgram(ByVal strName As String) As String
+    Public Function ChildProgram(ByVal strName As String, Optional ByVal strFrom As String = "/bin/sleep") As String
         Dim strPath As String = Path.Combine(Path.GetTempPath(), strName)
-        If Not File.Exists(strPath) Then File.Copy("/bin/sleep", strPath)
+        If Not File.Exists(strPath) Then File.Copy(strFrom, strPath)
         Return strPath
     End Function
 
