@@ -32,16 +32,16 @@ Public Class FrmAddControlling
             ' once; a disabled one is only stored.
             If wndMain.bINSTANCE_CONTROLLING_ENGINE_Running = True And rbEnabled.Checked = True Then
                 Dim newItem As New clsProcessesAllowed
-                Dim sThingy As String
+                Dim sProcess As String
 
                 Select Case modFiles.File_Extension(txtName.Text)
                     Case ""
-                        sThingy = modFiles.File_OnlyFilename(txtName.Text.Trim).ToLower
+                        sProcess = modFiles.File_OnlyFilename(txtName.Text.Trim).ToLower
                     Case Else
-                        sThingy = modFiles.File_OnlyFilename(txtName.Text.Trim).ToLower & "." & modFiles.File_Extension(txtName.Text).Trim.ToLower()
+                        sProcess = modFiles.File_OnlyFilename(txtName.Text.Trim).ToLower & "." & modFiles.File_Extension(txtName.Text).Trim.ToLower()
                 End Select
 
-                newItem.ProcessName = sThingy
+                newItem.ProcessName = sProcess
                 ' The designer limits the value to 0..1000, and 0 blocks every instance of the
                 ' program.
                 newItem.Allowed = CInt(txtAllowed.Value)

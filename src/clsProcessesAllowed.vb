@@ -5,7 +5,7 @@ Public Class clsProcessesAllowed
 #Region "Declarations"
 #Region "Variables"
     Private strName As String
-    Private oThread As New Thread(AddressOf Filename)
+    Private oThread As New Thread(AddressOf Watch)
     Private strLastBlocked As String = ""
     Private intAllowed As Integer
 #End Region
@@ -45,7 +45,7 @@ Public Class clsProcessesAllowed
         oThread.Abort()
     End Sub
 
-    Private Sub Filename()
+    Private Sub Watch()
         Dim arProcessesFound As New ArrayList
 
         Do

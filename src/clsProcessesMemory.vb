@@ -5,7 +5,7 @@ Public Class clsProcessesMemory
 #Region "Declarations"
 #Region "Variables"
     Private strName As String
-    Private oThread As New Thread(AddressOf Filename)
+    Private oThread As New Thread(AddressOf Watch)
     Private strLastBlocked As String = ""
     Private intMaxMemoryUsage As Integer
 #End Region
@@ -45,7 +45,7 @@ Public Class clsProcessesMemory
         oThread.Abort()
     End Sub
 
-    Private Sub Filename()
+    Private Sub Watch()
         Do
 #If Not CONFIG = "Debug" Then
             Try

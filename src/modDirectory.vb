@@ -9,7 +9,7 @@ Module modDirectory
     Public Function Directory_getSubFolders(ByVal strDirectory As String) As String()
         ' Built before the Try, so a path the constructor rejects throws to the caller instead of
         ' returning an empty list.
-        Dim strVB6BecauseSucks_FolderInfo As New System.IO.DirectoryInfo( _
+        Dim oFolderInfo As New System.IO.DirectoryInfo( _
                     strDirectory)
 
         Dim aFolders() As String
@@ -35,7 +35,7 @@ Module modDirectory
 
                 'Now add all folders found
                 For Each objFolder As System.IO.DirectoryInfo In _
-                          strVB6BecauseSucks_FolderInfo.GetDirectories
+                          oFolderInfo.GetDirectories
 
                     ' Keeps the window responsive on large trees, but UI events can run while the
                     ' walk is still in progress.

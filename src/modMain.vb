@@ -48,7 +48,7 @@ Module modMain
                     strMultiMsg = "It has been detected that there is another version of this application already running." & vbNewLine & vbNewLine
                     strMultiMsg += "This application will now be closed."
 
-                    ' After this dialog closes, End stops the process at once, so Destory and the
+                    ' After this dialog closes, End stops the process at once, so Destroy and the
                     ' normal shutdown do not run.
                     With New FrmMessageBox
                         'Dont log the message when its displayed
@@ -139,7 +139,7 @@ Module modMain
         ' This reads the same key as at startup; the splash is only closed when it was shown, so
         ' both reads must agree.
         If CBool(oXML.Read("StartUp", "ShowSplashScreen", "1")) = True Then
-            'Destory form
+            'Destroy form
             wndSplash.Close()
             wndSplash = Nothing
         End If
@@ -168,7 +168,7 @@ Module modMain
 
 
         'When we get here, the application has been closed
-        Destory()
+        Destroy()
     End Sub
 
 
@@ -176,7 +176,7 @@ Module modMain
     ''' Runs only after Application.Run returns, once the main form has closed. Disposing the tray
     ''' icon keeps it from lingering in the notification area.
     ''' </summary>
-    Private Sub Destory()
+    Private Sub Destroy()
         If CBool(oXML.Read("Settings", "UseSystemTraySupport", "1")) = True Then
             wndMain.niSystemTray.Dispose()
         End If
