@@ -4,7 +4,7 @@ Option Strict On
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-#Region "Get"
+#Region "Menu State"
     ''' <summary>
     ''' Rebuilds the enabled, checked and caption state of the shared menus and links on every tick.
     ''' Only the section whose menu is checked is refreshed, through the ElseIf chain. The
@@ -12,14 +12,8 @@ Partial Public Class FrmMain
     ''' whichever section is shown.
     ''' </summary>
     Public Sub tmrTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrTimer.Tick
-        Dim iLP As Integer
-        Dim iLP2 As Integer
-        Dim iLP3 As Integer
-        Dim iLP4 As Integer
-        Dim iMax_iLP As Integer
-        Dim iMax_iLP3 As Integer
-        Dim clsProcAllowed As clsProcessesAllowed
-        Dim strTemp As String
+        Dim intRow As Integer
+        Dim intEntry As Integer
 
         ' The sections are tested in order and only the first checked one is handled. If none is
         ' checked, only the code after the chain runs.
@@ -127,7 +121,7 @@ Partial Public Class FrmMain
                     mnuStatusDisabled.Enabled = True
                     ' Properties works on a single item, so it is disabled for a multiple
                     ' selection.
-                    If CBool(lstvControlling.SelectedItems.Count > 1) Then
+                    If lstvControlling.SelectedItems.Count > 1 Then
                         mnuProperties.Enabled = False
                     Else
                         mnuProperties.Enabled = True
@@ -160,24 +154,22 @@ Partial Public Class FrmMain
             If bINSTANCE_CONTROLLING_ENGINE_Running = True Then
                 If mnuSectionInstanceControlling.Checked = True Then
                     'Update time last blocked
-                    iMax_iLP3 = oINSTANCE_CONTROLLING_List.Count - 1
                     ' The bound is taken once, before the loop starts. The row bound below is
                     ' taken again for each entry.
-                    For iLP3 = 0 To iMax_iLP3
+                    For intEntry = 0 To oINSTANCE_CONTROLLING_List.Count - 1
                         ' An entry with no LastBlocked text never touches its row, so the column
                         ' keeps its earlier value rather than being cleared.
-                        If CType(oINSTANCE_CONTROLLING_List.Item(iLP3), clsProcessesAllowed).LastBlocked = "" Then Continue For
-                        iMax_iLP = lstvControlling.Items.Count - 1
-                        For iLP = 0 To iMax_iLP
+                        If CType(oINSTANCE_CONTROLLING_List.Item(intEntry), clsProcessesAllowed).LastBlocked = "" Then Continue For
+                        For intRow = 0 To lstvControlling.Items.Count - 1
                             ' Rows are matched to engine entries by file name, ignoring case. If
                             ' two entries share a file name, each writes into every matching row
                             ' and the later entry in the list wins.
-                            If lstvControlling.Items(iLP).Text.ToLower = File_OnlyFilename(CType(oINSTANCE_CONTROLLING_List.Item(iLP3), clsProcessesAllowed).ProcessName).ToLower Then
+                            If lstvControlling.Items(intRow).Text.ToLower = File_OnlyFilename(CType(oINSTANCE_CONTROLLING_List.Item(intEntry), clsProcessesAllowed).ProcessName).ToLower Then
                                 ' This Continue For skips to the next row, not the next entry. The
                                 ' cell is written only when its text differs, so an unchanged row
                                 ' is not redrawn every tick.
-                                If lstvControlling.Items(iLP).SubItems(4).Text = CType(oINSTANCE_CONTROLLING_List.Item(iLP3), clsProcessesAllowed).LastBlocked Then Continue For
-                                lstvControlling.Items(iLP).SubItems(4).Text = CType(oINSTANCE_CONTROLLING_List.Item(iLP3), clsProcessesAllowed).LastBlocked
+                                If lstvControlling.Items(intRow).SubItems(4).Text = CType(oINSTANCE_CONTROLLING_List.Item(intEntry), clsProcessesAllowed).LastBlocked Then Continue For
+                                lstvControlling.Items(intRow).SubItems(4).Text = CType(oINSTANCE_CONTROLLING_List.Item(intEntry), clsProcessesAllowed).LastBlocked
                             End If
                         Next
                     Next
@@ -312,7 +304,7 @@ Partial Public Class FrmMain
                     mnuDelete2.Enabled = True
                     mnuStatusEnabled.Enabled = True
                     mnuStatusDisabled.Enabled = True
-                    If CBool(lstvLaunching.SelectedItems.Count > 1) Then
+                    If lstvLaunching.SelectedItems.Count > 1 Then
                         mnuProperties.Enabled = False
                     Else
                         mnuProperties.Enabled = True
@@ -459,7 +451,7 @@ Partial Public Class FrmMain
                     mnuDelete2.Enabled = True
                     mnuStatusEnabled.Enabled = True
                     mnuStatusDisabled.Enabled = True
-                    If CBool(lstvMemory.SelectedItems.Count > 1) Then
+                    If lstvMemory.SelectedItems.Count > 1 Then
                         mnuProperties.Enabled = False
                     Else
                         mnuProperties.Enabled = True
@@ -490,17 +482,15 @@ Partial Public Class FrmMain
             If bINSTANCE_MEMORY_ENGINE_Running = True Then
                 If mnuSectionInstanceMemory.Checked = True Then
                     'Update time last blocked
-                    iMax_iLP3 = oINSTANCE_MEMORY_List.Count - 1
-                    For iLP3 = 0 To iMax_iLP3
-                        If CType(oINSTANCE_MEMORY_List.Item(iLP3), clsProcessesMemory).LastBlocked = "" Then Continue For
-                        iMax_iLP = lstvMemory.Items.Count - 1
-                        For iLP = 0 To iMax_iLP
-                            If lstvMemory.Items(iLP).Text.ToLower = File_OnlyFilename(CType(oINSTANCE_MEMORY_List.Item(iLP3), clsProcessesMemory).ProcessName).ToLower Then
+                    For intEntry = 0 To oINSTANCE_MEMORY_List.Count - 1
+                        If CType(oINSTANCE_MEMORY_List.Item(intEntry), clsProcessesMemory).LastBlocked = "" Then Continue For
+                        For intRow = 0 To lstvMemory.Items.Count - 1
+                            If lstvMemory.Items(intRow).Text.ToLower = File_OnlyFilename(CType(oINSTANCE_MEMORY_List.Item(intEntry), clsProcessesMemory).ProcessName).ToLower Then
                                 ' Same rule as the controlling list: only a changed LastBlocked
                                 ' value is written into column 4, and rows are matched by file
                                 ' name, ignoring case.
-                                If lstvMemory.Items(iLP).SubItems(4).Text = CType(oINSTANCE_MEMORY_List.Item(iLP3), clsProcessesMemory).LastBlocked Then Continue For
-                                lstvMemory.Items(iLP).SubItems(4).Text = CType(oINSTANCE_MEMORY_List.Item(iLP3), clsProcessesMemory).LastBlocked
+                                If lstvMemory.Items(intRow).SubItems(4).Text = CType(oINSTANCE_MEMORY_List.Item(intEntry), clsProcessesMemory).LastBlocked Then Continue For
+                                lstvMemory.Items(intRow).SubItems(4).Text = CType(oINSTANCE_MEMORY_List.Item(intEntry), clsProcessesMemory).LastBlocked
                             End If
                         Next
                     Next
