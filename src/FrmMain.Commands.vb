@@ -1,15 +1,6 @@
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-#Region "Instance Controlling Controls"
-#End Region
-
-#Region "Instance Launching Controls"
-#End Region
-
-#Region "Instance Memory Controls"
-#End Region
-
 #Region "Windows Drag / Drop"
 
     Private Sub lstvControlling_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles llNoControllingPrograms.DragDrop, lstvControlling.DragDrop

@@ -5,10 +5,6 @@ Imports System.IO
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-#Region "Main Variables"
-
-#End Region
-
 #Region "Functions/Subs: Menu Systems"
     ''' <summary>
     ''' Removes every row whose status is "Disabled" from the list for the section that is checked.

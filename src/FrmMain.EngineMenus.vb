@@ -15,7 +15,6 @@ Partial Public Class FrmMain
         SystemTray = 2
     End Enum
 
-#Region " wndMain.vb "
 #Region " General Functions Program "
     ''' <summary>
     ''' Opens the add dialog for the list whose section menu item is checked, filled from the
@@ -521,6 +520,5 @@ Partial Public Class FrmMain
         frmAddMemory.Dispose()
         frmAddMemory = Nothing
     End Sub
-#End Region
 #End Region
 End Class

@@ -3,8 +3,6 @@ Option Explicit On
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    ' Declarations
-
 #Region "Instance Controlling Engine:"
     ''' <summary>
     ''' This procedure takes all the items in the 'Instance Controlling'

@@ -1,12 +1,5 @@
-#Region "Imports"
 Imports System.Runtime.InteropServices
 
-#End Region
-
-#Region "ZALTAZO"
-#End Region
-
-#Region "FrmMain"
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
@@ -104,7 +97,3 @@ Partial Public Class FrmMain
 #End Region
 
 End Class
-#End Region
-
-#Region "ZALTAZO"
-#End Region

@@ -1,10 +1,6 @@
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    ' -----------------------------------------------------------------------------------------
-    ' Declarations
-    ' -----------------------------------------------------------------------------------------
-
     ''' <summary>
     ''' Shows one section panel and hides the other three. It checks that section's menu item and
     ''' saves which section is shown.
