@@ -108,7 +108,6 @@ Public Class clsEncryption
         Dim intCounter As Integer = -1
         Dim strKey(26) As String
         Dim strData(26) As String
-        Dim strNewString As String
         Dim intCode, intCharPos, intPos, intChar As Integer
         Dim strCharacter As String
 
@@ -169,8 +168,7 @@ Public Class clsEncryption
                 End If
             Next
 
-            strNewString = strActualData
-            Return strNewString
+            Return strActualData
         Catch exp As Exception
             Return ""
         End Try
@@ -348,31 +346,31 @@ Public Class clsEncryption
         ' Switches characters around, similar to ROT13
         '
         Dim intCount As Integer
-        Dim strText2 As String
-        Dim intName As Integer
+        Dim strChar As String
+        Dim intCharCode As Integer
 
         For intCount = 1 To Len(strText)
-            strText2 = Mid(strText, intCount, 1)
-            If Asc(strText2) >= 97 And Asc(strText2) <= 122 Then
-                intName = Asc(strText2)
-                If intName >= 97 And intName <= 109 Then
-                    Mid(strText, intCount, 1) = Chr(Asc(strText2) + 13)
+            strChar = Mid(strText, intCount, 1)
+            If Asc(strChar) >= 97 And Asc(strChar) <= 122 Then
+                intCharCode = Asc(strChar)
+                If intCharCode >= 97 And intCharCode <= 109 Then
+                    Mid(strText, intCount, 1) = Chr(Asc(strChar) + 13)
                 Else
-                    Mid(strText, intCount, 1) = Chr(Asc(strText2) - 13)
+                    Mid(strText, intCount, 1) = Chr(Asc(strChar) - 13)
                 End If
-            ElseIf Asc(strText2) >= 65 And Asc(strText2) <= 90 Then
-                intName = Asc(strText2)
-                If intName >= 65 And intName <= 77 Then
-                    Mid(strText, intCount, 1) = Chr(Asc(strText2) + 13)
+            ElseIf Asc(strChar) >= 65 And Asc(strChar) <= 90 Then
+                intCharCode = Asc(strChar)
+                If intCharCode >= 65 And intCharCode <= 77 Then
+                    Mid(strText, intCount, 1) = Chr(Asc(strChar) + 13)
                 Else
-                    Mid(strText, intCount, 1) = Chr(Asc(strText2) - 13)
+                    Mid(strText, intCount, 1) = Chr(Asc(strChar) - 13)
                 End If
-            ElseIf Asc(strText2) >= 48 And Asc(strText2) <= 57 Then
-                intName = Asc(strText2)
-                If intName >= 48 And intName <= 52 Then
-                    Mid(strText, intCount, 1) = Chr(Asc(strText2) + 5)
+            ElseIf Asc(strChar) >= 48 And Asc(strChar) <= 57 Then
+                intCharCode = Asc(strChar)
+                If intCharCode >= 48 And intCharCode <= 52 Then
+                    Mid(strText, intCount, 1) = Chr(Asc(strChar) + 5)
                 Else
-                    Mid(strText, intCount, 1) = Chr(Asc(strText2) - 5)
+                    Mid(strText, intCount, 1) = Chr(Asc(strChar) - 5)
                 End If
             End If
         Next

@@ -20,8 +20,6 @@ Public Class clsXML
 
 #Region "Instance Methods"
     Sub Create()
-        Dim ex As Exception
-
         Try
             If File.Exists(Filename) = False Then
                 Dim sw As New StreamWriter(File.Open(Filename, FileMode.Create))
@@ -30,7 +28,7 @@ Public Class clsXML
                 sw.WriteLine("</Configuration>")
                 sw.Close()
             End If
-        Catch ex
+        Catch ex As Exception
         End Try
     End Sub
 
@@ -43,8 +41,6 @@ Public Class clsXML
     Public Function Read(ByVal strSection As String, ByVal strSetting As String, ByVal strDefault As String) As String
         Dim xmlDoc As New XmlDocument
         Dim oNode As XmlNode
-        Dim strString As String
-        Dim ex As Exception
 
         xmlDoc.XmlResolver = Nothing
 
@@ -54,12 +50,11 @@ Public Class clsXML
 
             oNode = xmlDoc.DocumentElement.SelectSingleNode("/Configuration/" & strSection & "/Setting[@Name=""" & strSetting & """]")
             If Not (oNode Is Nothing) Then
-                strString = oNode.Attributes.GetNamedItem("Value").Value
-                Return strString
+                Return oNode.Attributes.GetNamedItem("Value").Value
             Else
                 Return strDefault
             End If
-        Catch ex
+        Catch ex As Exception
             Return strDefault
         End Try
     End Function
@@ -68,7 +63,6 @@ Public Class clsXML
         Dim xmlDoc As New XmlDocument
         Dim oElement As XmlElement
         Dim oNode As XmlNode
-        Dim ex As Exception, ex2 As Exception
 
         xmlDoc.XmlResolver = Nothing
 
@@ -93,14 +87,14 @@ Public Class clsXML
                         oNode.AppendChild(xmlDoc.CreateElement(strSection))
                         oNode = xmlDoc.DocumentElement.SelectSingleNode("/Configuration/" & strSection)
                         oNode.AppendChild(oElement)
-                    Catch ex2
+                    Catch ex2 As Exception
                         Exit Sub
                     End Try
                 End If
             End If
 
             xmlDoc.Save(Filename)
-        Catch ex
+        Catch ex As Exception
         End Try
     End Sub
 #End Region

@@ -77,10 +77,8 @@ Module modFiles
     ''' <returns>Size of file in bytes</returns>
     ''' <remarks>Size of file in bytes</remarks>
     Public Function File_Size(ByRef strFilename As String) As String
-        Dim strReturn As String
         ' FileLen throws for a missing file. The size comes back as text, for example "2048".
-        strReturn = CStr(FileLen(strFilename))
-        Return strReturn
+        Return CStr(FileLen(strFilename))
     End Function
 
     ''' <summary>
@@ -93,7 +91,7 @@ Module modFiles
     Public Sub File_Open(ByRef FormName As Form, ByRef strFilename As String, ByRef WindowState As file_LoadStyle)
         ' Opens the file with its associated program. The form handle is the owner for any dialog
         ' the shell shows.
-        Dim result As Integer = ShellExecute(FormName.Handle.ToInt32, "Open", strFilename, "", "", WindowState)
+        ShellExecute(FormName.Handle.ToInt32, "Open", strFilename, "", "", WindowState)
     End Sub
 
     ''' <summary>
@@ -102,10 +100,8 @@ Module modFiles
     ''' <param name="strFilename">File name to the name of</param>
     ''' <returns>Only the name excluding the extension</returns>
     Public Function File_OnlyFilename(ByRef strFilename As String) As String
-        Dim strReturn As String
         ' "C:\a\b.tar.gz" gives "b.tar"; only the last extension is dropped.
-        strReturn = System.IO.Path.GetFileNameWithoutExtension(strFilename)
-        Return strReturn
+        Return System.IO.Path.GetFileNameWithoutExtension(strFilename)
     End Function
 
     ''' <summary>
@@ -124,9 +120,6 @@ Module modFiles
     ''' <param name="bSilent">Do operation silently</param>
     ''' <remarks>Deletes a file using the shell API</remarks>
     Public Sub File_DeleteA(ByVal strFilename As String, Optional ByVal bConfirm As Boolean = True, Optional ByVal bSilent As Boolean = False)
-        Dim strNull As String
-        strNull = ""
-
         Dim SHFileOp As SHFILEOPSTRUCT
 
         Try
@@ -324,10 +317,8 @@ Module modFiles
     ''' <returns>Only the file name</returns>
     ''' <remarks>Only the file name</remarks>
     Public Function File_ShortPath(ByRef strFilename As String) As String
-        Dim strReturn As String
         ' "C:\a\b.txt" gives "b.txt".
-        strReturn = System.IO.Path.GetFileName(strFilename)
-        Return strReturn
+        Return System.IO.Path.GetFileName(strFilename)
     End Function
 
     ''' <summary>
@@ -337,10 +328,8 @@ Module modFiles
     ''' <returns>Path excluding file name</returns>
     ''' <remarks>Path excluding the file name</remarks>
     Public Function File_GetPath(ByRef strFilename As String) As String
-        Dim strReturn As String
         ' "C:\a\b.txt" gives "C:\a"; a root such as "C:\" gives Nothing.
-        strReturn = System.IO.Path.GetDirectoryName(strFilename)
-        Return strReturn
+        Return System.IO.Path.GetDirectoryName(strFilename)
     End Function
 
     ''' <summary>
