@@ -26,12 +26,12 @@ Partial Public Class FrmMain
         If wndCheckProtection(False) = MsgBoxResult.No Then Exit Sub
         If mnuSectionInstanceControlling.Checked Then
             Dim strProgram As String
-            Dim strInstance As String
+            Dim strExtension As String
             Dim strInstancesAllowed As String
             Dim strState As String
 
             strProgram = lstvControlling.Items(lstvControlling.SelectedItems(0).Index).Text
-            strInstance = lstvControlling.Items(lstvControlling.SelectedItems(0).Index).SubItems(1).Text
+            strExtension = lstvControlling.Items(lstvControlling.SelectedItems(0).Index).SubItems(1).Text
             strInstancesAllowed = lstvControlling.Items(lstvControlling.SelectedItems(0).Index).SubItems(2).Text
             strState = lstvControlling.Items(lstvControlling.SelectedItems(0).Index).SubItems(3).Text
 
@@ -47,7 +47,7 @@ Partial Public Class FrmMain
                 ' The controlling list keeps name and extension in separate columns, so they are
                 ' joined again for editing, e.g. "notepad" and "exe" give "notepad.exe". An empty
                 ' extension column leaves the name alone.
-                If strInstance <> "" Then .txtName.Text += "." + strInstance
+                If strExtension <> "" Then .txtName.Text += "." + strExtension
                 If strState = "Enabled" Then
                     .rbEnabled.Checked = True
                 Else
@@ -93,12 +93,12 @@ Partial Public Class FrmMain
 
         ElseIf mnuSectionInstanceMemory.Checked Then
             Dim strName As String
-            Dim strProgram As String
+            Dim strExtension As String
             Dim strMemory As String
             Dim strState As String
 
             strName = lstvMemory.Items(lstvMemory.SelectedItems(0).Index).Text
-            strProgram = lstvMemory.Items(lstvMemory.SelectedItems(0).Index).SubItems(1).Text
+            strExtension = lstvMemory.Items(lstvMemory.SelectedItems(0).Index).SubItems(1).Text
             strMemory = lstvMemory.Items(lstvMemory.SelectedItems(0).Index).SubItems(2).Text
             strState = lstvMemory.Items(lstvMemory.SelectedItems(0).Index).SubItems(3).Text
 
@@ -117,7 +117,7 @@ Partial Public Class FrmMain
                 If CInt(strMemory) < 1 Then .txtMemory.Value = 1 Else .txtMemory.Value = CInt(strMemory)
                 ' Column 1 holds the extension for the memory list, joined back onto the name as
                 ' in the controlling branch.
-                If strProgram <> "" Then .txtName.Text += "." + strProgram
+                If strExtension <> "" Then .txtName.Text += "." + strExtension
                 If strState = "Enabled" Then
                     .rbEnabled.Checked = True
                 Else
@@ -219,10 +219,10 @@ Partial Public Class FrmMain
         If wndCheckProtection(False) = MsgBoxResult.No Then Exit Sub
 
         If mnuSectionInstanceControlling.Checked Then
-            Dim stridx As Integer
-            For stridx = 0 To lstvControlling.Items.Count - 1
-                lstvControlling.Items(stridx).SubItems(3).Text = "Enabled"
-            Next stridx
+            Dim intRow As Integer
+            For intRow = 0 To lstvControlling.Items.Count - 1
+                lstvControlling.Items(intRow).SubItems(3).Text = "Enabled"
+            Next intRow
             ' Regroups the list after every state text has changed.
             wndSortIntoGroups()
             ' A running engine works from its own list, so the list is rebuilt from the list view
@@ -238,17 +238,17 @@ Partial Public Class FrmMain
 
         ElseIf mnuSectionInstanceLaunching.Checked Then
             ' The launching branch only changes the list view. No engine list is rebuilt here.
-            Dim stridx As Integer
-            For stridx = 0 To lstvLaunching.Items.Count - 1
-                lstvLaunching.Items(stridx).SubItems(1).Text = "Enabled"
-            Next stridx
+            Dim intRow As Integer
+            For intRow = 0 To lstvLaunching.Items.Count - 1
+                lstvLaunching.Items(intRow).SubItems(1).Text = "Enabled"
+            Next intRow
             wndSortIntoGroups()
 
         ElseIf mnuSectionInstanceMemory.Checked Then
-            Dim stridx As Integer
-            For stridx = 0 To lstvMemory.Items.Count - 1
-                lstvMemory.Items(stridx).SubItems(3).Text = "Enabled"
-            Next stridx
+            Dim intRow As Integer
+            For intRow = 0 To lstvMemory.Items.Count - 1
+                lstvMemory.Items(intRow).SubItems(3).Text = "Enabled"
+            Next intRow
             wndSortIntoGroups()
             If wndMain.bINSTANCE_MEMORY_ENGINE_Running Then
                 wndMain.INSTANCE_MEMORY_ENGINE_DeleteList()
@@ -266,10 +266,10 @@ Partial Public Class FrmMain
         If wndCheckProtection(False) = MsgBoxResult.No Then Exit Sub
 
         If mnuSectionInstanceControlling.Checked Then
-            Dim stridx As Integer
-            For stridx = 0 To lstvControlling.Items.Count - 1
-                lstvControlling.Items(stridx).SubItems(3).Text = "Disabled"
-            Next stridx
+            Dim intRow As Integer
+            For intRow = 0 To lstvControlling.Items.Count - 1
+                lstvControlling.Items(intRow).SubItems(3).Text = "Disabled"
+            Next intRow
             wndSortIntoGroups()
             ' Same rebuild as in mnuAllEnable_Click. Disabling every row usually leaves the list
             ' empty, which stops the engine.
@@ -282,17 +282,17 @@ Partial Public Class FrmMain
             End If
 
         ElseIf mnuSectionInstanceLaunching.Checked Then
-            Dim stridx As Integer
-            For stridx = 0 To lstvLaunching.Items.Count - 1
-                lstvLaunching.Items(stridx).SubItems(1).Text = "Disabled"
-            Next stridx
+            Dim intRow As Integer
+            For intRow = 0 To lstvLaunching.Items.Count - 1
+                lstvLaunching.Items(intRow).SubItems(1).Text = "Disabled"
+            Next intRow
             wndSortIntoGroups()
 
         ElseIf mnuSectionInstanceMemory.Checked Then
-            Dim stridx As Integer
-            For stridx = 0 To lstvMemory.Items.Count - 1
-                lstvMemory.Items(stridx).SubItems(3).Text = "Disabled"
-            Next stridx
+            Dim intRow As Integer
+            For intRow = 0 To lstvMemory.Items.Count - 1
+                lstvMemory.Items(intRow).SubItems(3).Text = "Disabled"
+            Next intRow
             wndSortIntoGroups()
             If wndMain.bINSTANCE_MEMORY_ENGINE_Running Then
                 wndMain.INSTANCE_MEMORY_ENGINE_DeleteList()

@@ -904,18 +904,18 @@ Partial Public Class FrmMain
         Try
 
             ' Variables
-            Dim Process As New ProcessStartInfo
+            Dim oStartInfo As New ProcessStartInfo
 
             ' Start the process.
-            Process.FileName = strFilename
-            Process.Arguments = strArguments
+            oStartInfo.FileName = strFilename
+            oStartInfo.Arguments = strArguments
             ' With bUseShell False, strFilename must be an executable. Opening a document through
             ' its associated program needs True.
-            Process.UseShellExecute = bUseShell
-            Process.WindowStyle = oStyle
+            oStartInfo.UseShellExecute = bUseShell
+            oStartInfo.WindowStyle = oStyle
 
             ' Start does not wait for the program. True only means the launch call did not throw.
-            System.Diagnostics.Process.Start(Process)
+            System.Diagnostics.Process.Start(oStartInfo)
 
             Return True
 
@@ -960,35 +960,32 @@ Partial Public Class FrmMain
             ' (column 3 here).
             ' The loop runs over a copy, because the removals change the list's own items.
             For Each lvi As ListViewItem In New ArrayList(Me.lstvControlling.Items)
-                Dim lvinew As ListViewItem = lvi
                 lvi.Remove()
-                If lvinew.SubItems(3).Text = "Enabled" Then lvinew.Group = lstvControlling.Groups(0)
-                If lvinew.SubItems(3).Text = "Disabled" Then lvinew.Group = lstvControlling.Groups(1)
-                Me.lstvControlling.Items.Add(lvinew)
+                If lvi.SubItems(3).Text = "Enabled" Then lvi.Group = lstvControlling.Groups(0)
+                If lvi.SubItems(3).Text = "Disabled" Then lvi.Group = lstvControlling.Groups(1)
+                Me.lstvControlling.Items.Add(lvi)
             Next
         End If
 
         ' Launching
         If Me.lstvLaunching.Items.Count > 0 Then
             For Each lvi As ListViewItem In New ArrayList(Me.lstvLaunching.Items)
-                Dim lvinew As ListViewItem = lvi
                 lvi.Remove()
                 ' In the launching list the status is read from column 1.
-                If lvinew.SubItems(1).Text = "Enabled" Then lvinew.Group = lstvLaunching.Groups(0)
-                If lvinew.SubItems(1).Text = "Disabled" Then lvinew.Group = lstvLaunching.Groups(1)
-                Me.lstvLaunching.Items.Add(lvinew)
+                If lvi.SubItems(1).Text = "Enabled" Then lvi.Group = lstvLaunching.Groups(0)
+                If lvi.SubItems(1).Text = "Disabled" Then lvi.Group = lstvLaunching.Groups(1)
+                Me.lstvLaunching.Items.Add(lvi)
             Next
         End If
 
         ' Memory
         If Me.lstvMemory.Items.Count > 0 Then
             For Each lvi As ListViewItem In New ArrayList(Me.lstvMemory.Items)
-                Dim lvinew As ListViewItem = lvi
                 lvi.Remove()
                 ' In the memory list the status is read from column 3.
-                If lvinew.SubItems(3).Text = "Enabled" Then lvinew.Group = lstvMemory.Groups(0)
-                If lvinew.SubItems(3).Text = "Disabled" Then lvinew.Group = lstvMemory.Groups(1)
-                Me.lstvMemory.Items.Add(lvinew)
+                If lvi.SubItems(3).Text = "Enabled" Then lvi.Group = lstvMemory.Groups(0)
+                If lvi.SubItems(3).Text = "Disabled" Then lvi.Group = lstvMemory.Groups(1)
+                Me.lstvMemory.Items.Add(lvi)
             Next
         End If
 

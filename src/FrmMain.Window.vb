@@ -17,18 +17,18 @@ Partial Public Class FrmMain
         pHistory.Visible = False
 
         ' Reset the links
-        Dim iOldArea As New LinkArea(0, llInstanceControlling.Text.Length)
-        Dim iNewArea As New LinkArea(0, llInstanceLaunching.Text.Length)
-        Dim iNewArea2 As New LinkArea(0, llInstanceMemory.Text.Length)
-        Dim iNewArea3 As New LinkArea(0, llHistory.Text.Length)
+        Dim iControllingArea As New LinkArea(0, llInstanceControlling.Text.Length)
+        Dim iLaunchingArea As New LinkArea(0, llInstanceLaunching.Text.Length)
+        Dim iMemoryArea As New LinkArea(0, llInstanceMemory.Text.Length)
+        Dim iHistoryArea As New LinkArea(0, llHistory.Text.Length)
         Dim iTurnOff As New LinkArea(0, 0)
 
         ' Every section link is made clickable again over its whole text before the current one is
         ' switched off.
-        llInstanceControlling.LinkArea = iOldArea
-        llInstanceLaunching.LinkArea = iNewArea
-        llInstanceMemory.LinkArea = iNewArea2
-        llHistory.LinkArea = iNewArea3
+        llInstanceControlling.LinkArea = iControllingArea
+        llInstanceLaunching.LinkArea = iLaunchingArea
+        llInstanceMemory.LinkArea = iMemoryArea
+        llHistory.LinkArea = iHistoryArea
 
         ' Remove the : from all choices
         If Microsoft.VisualBasic.Right(llInstanceControlling.Text, 1) = ":" Then llInstanceControlling.Text = Microsoft.VisualBasic.Left(llInstanceControlling.Text, llInstanceControlling.Text.Length - 1)
