@@ -171,7 +171,6 @@ Partial Public Class FrmMain
             Dim pss As Process()
             Dim ps As Process
             Dim strFilePath As String
-            Dim ex As Exception
             pss = System.Diagnostics.Process.GetProcesses
             For Each ps In pss
                 Application.DoEvents()
@@ -182,7 +181,7 @@ Partial Public Class FrmMain
                         Try
                             MainMod = ps.MainModule
                             strFilePath = MainMod.FileName
-                        Catch ex
+                        Catch
                             strFilePath = ""
                         End Try
                         ' A process whose path could not be read is skipped, because a relaunch needs
@@ -400,11 +399,8 @@ Partial Public Class FrmMain
                 Do Until intCount = Me.lstvControlling.Items.Count - 1
                     intCount += 1
                     If Me.lstvControlling.Items(intCount).Selected = True Then
-                        Dim lstv As New ListViewItem
-                        ' This stores the row object itself, not a copy, so the item created on
-                        ' the line above is discarded.
-                        lstv = Me.lstvControlling.Items.Item(intCount)
-                        oIC_Copied.Add(lstv)
+                        ' This stores the row object itself, not a copy.
+                        oIC_Copied.Add(Me.lstvControlling.Items.Item(intCount))
                         ' A cut row is taken out of the ListView, so it can be added back into a
                         ' list by Paste.
                         Me.lstvControlling.Items.RemoveAt(intCount)
@@ -427,9 +423,7 @@ Partial Public Class FrmMain
                 Do Until intCount = Me.lstvLaunching.Items.Count - 1
                     intCount += 1
                     If Me.lstvLaunching.Items(intCount).Selected = True Then
-                        Dim lstv As New ListViewItem
-                        lstv = Me.lstvLaunching.Items.Item(intCount)
-                        oIL_Copied.Add(lstv)
+                        oIL_Copied.Add(Me.lstvLaunching.Items.Item(intCount))
                         Me.lstvLaunching.Items.RemoveAt(intCount)
                         intCount -= 1
                     End If
@@ -444,9 +438,7 @@ Partial Public Class FrmMain
                 Do Until intCount = Me.lstvMemory.Items.Count - 1
                     intCount += 1
                     If Me.lstvMemory.Items(intCount).Selected = True Then
-                        Dim lstv As New ListViewItem
-                        lstv = Me.lstvMemory.Items.Item(intCount)
-                        oIM_Copied.Add(lstv)
+                        oIM_Copied.Add(Me.lstvMemory.Items.Item(intCount))
                         Me.lstvMemory.Items.RemoveAt(intCount)
                         intCount -= 1
                     End If
@@ -473,9 +465,7 @@ Partial Public Class FrmMain
                 oIC_Copied.Clear()
                 For a As Integer = 0 To Me.lstvControlling.Items.Count - 1
                     If Me.lstvControlling.Items(a).Selected = True Then
-                        Dim lstv As New ListViewItem
-                        lstv = Me.lstvControlling.Items.Item(a)
-                        oIC_Copied.Add(lstv)
+                        oIC_Copied.Add(Me.lstvControlling.Items.Item(a))
                     End If
                 Next
             Catch ex As Exception
@@ -486,9 +476,7 @@ Partial Public Class FrmMain
                 oIL_Copied.Clear()
                 For a As Integer = 0 To Me.lstvLaunching.Items.Count - 1
                     If Me.lstvLaunching.Items(a).Selected = True Then
-                        Dim lstv As New ListViewItem
-                        lstv = Me.lstvLaunching.Items.Item(a)
-                        oIL_Copied.Add(lstv)
+                        oIL_Copied.Add(Me.lstvLaunching.Items.Item(a))
                     End If
                 Next
             Catch ex As Exception
@@ -499,9 +487,7 @@ Partial Public Class FrmMain
                 oIM_Copied.Clear()
                 For a As Integer = 0 To Me.lstvMemory.Items.Count - 1
                     If Me.lstvMemory.Items(a).Selected = True Then
-                        Dim lstv As New ListViewItem
-                        lstv = Me.lstvMemory.Items.Item(a)
-                        oIM_Copied.Add(lstv)
+                        oIM_Copied.Add(Me.lstvMemory.Items.Item(a))
                     End If
                 Next
             Catch ex As Exception

@@ -31,9 +31,8 @@ Public Class FrmMessageBox
         If eSound = SoundType.SystemHand Then strSound = "SystemHand"
         If eSound = SoundType.SystemQuestion Then strSound = "SystemQuestion"
         Application.DoEvents()
-        ' 193 is SND_APPLICATION + SND_PURGE + SND_ASYNC (128 + 64 + 1), so the sound plays
-        ' without blocking the dialog.
-        PlaySound(strSound, 0, 193)
+        ' SND_ASYNC plays the sound without blocking the dialog.
+        PlaySound(strSound, 0, SND_APPLICATION Or SND_PURGE Or SND_ASYNC)
     End Sub
 
     ''' <summary>

@@ -422,14 +422,14 @@ Module modControls
 
             ' Sort it!
             For N = 0 To ListViewName.Items.Count - 1
-                ListViewName.Items(N).Text = Format(CInt(N + 1), strFormat).ToString
+                ListViewName.Items(N).Text = Format(N + 1, strFormat)
             Next
 
         Else
 
             ' Normal sort
             For N = 0 To ListViewName.Items.Count - 1
-                ListViewName.Items(N).Text = (CInt(N + 1)).ToString
+                ListViewName.Items(N).Text = (N + 1).ToString
             Next
 
         End If
